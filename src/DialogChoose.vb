@@ -18,7 +18,8 @@ Public Class DialogChoose
     Private Sub DialogChoose_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Application.DoEvents()
         Dim i As Integer
-        If My.Computer.FileSystem.DirectoryExists(gAppUserDataPath) Then
+        If Not My.Computer.FileSystem.DirectoryExists(gAppUserDataPath) Then
+            My.Computer.FileSystem.CreateDirectory(gAppUserDataPath)
         End If
         Dim Files As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(gAppUserDataPath, FileIO.SearchOption.SearchTopLevelOnly, "*.bill")
 

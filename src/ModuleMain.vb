@@ -118,7 +118,7 @@ Module ModuleMain
 
 #Region "Make, Delete Connection"
     Public Sub Main()
-        'NOP
+        Application.Run(MDIParent1)
     End Sub
     Function MakeNewConnection(ByVal DBFile As String, ByVal DatabasePassword As String) As Boolean
         Try

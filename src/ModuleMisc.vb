@@ -1,11 +1,11 @@
 Module ModuleMisc
 
 #Region "Misc Functions - GST Validations"
-    Public Function Lorrovex_CheckPAN(ByVal PAN As String) As Boolean
+    Public Function Sko_CheckPAN(ByVal PAN As String) As Boolean
         Dim Rgx As New System.Text.RegularExpressions.Regex("^(?-i:[A-Z]{3}[CPHFATBLJG][A-Z]\d{4}[A-Z])$")
         Return Rgx.IsMatch(PAN)
     End Function
-    Public Function Lorrovex_GSTIN(ByVal GSTIN As String) As Boolean
+    Public Function Sko_GSTIN(ByVal GSTIN As String) As Boolean
         Dim Rgx As New System.Text.RegularExpressions.Regex("^\d{2}[A-Z]{5}\d{4}[A-Z][A-Z0-9]{2,3}$")
         Return Rgx.IsMatch(GSTIN)
     End Function

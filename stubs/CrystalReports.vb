@@ -1,0 +1,267 @@
+' Stand-in for the Crystal Reports engine and viewer, a renderer that does not exist off Windows.
+' It is a plain stand-in: a template (.rpt) is the stand-in's own plain text form, read by Load:
+'   [Section name]             a section; "[Section name suppressed]" starts hidden
+'   Text Name = caption        a text object; "\n" in the caption is a line break
+'   Picture Name               a picture object
+'   Parameter Name             a parameter field
+'   Details Col1, Col2, ...    where the data rows are listed, with these columns
+'   # ...                      a comment
+' The filled report is text: each shown section's text objects and the data rows. A page holds
+' RowsPerPage data rows. Only the members the program calls are present.
+Imports System.Drawing
+Imports System.Drawing.Printing
+
+Namespace CrystalDecisions.Shared
+    Public Enum ExportFormatType
+        NoFormat = 0
+        CrystalReport = 1
+        RichText = 2
+        WordForWindows = 3
+        Excel = 4
+        PortableDocFormat = 5
+        HTML32 = 6
+        HTML40 = 7
+    End Enum
+
+    Public Class ReportPageRequestContext
+    End Class
+End Namespace
+
+Namespace CrystalDecisions.CrystalReports.Engine
+    Public Class ReportObject
+        Public Property Name As String
+        Public Property Height As Integer = 100
+    End Class
+
+    Public Class TextObject
+        Inherits ReportObject
+        Public Property Text As String = ""
+    End Class
+
+    Public Class PictureObject
+        Inherits ReportObject
+    End Class
+
+    Public Class ReportObjects
+        Friend ReadOnly List As New List(Of ReportObject)
+
+        Default Public ReadOnly Property Item(ByVal name As String) As ReportObject
+            Get
+                Dim o As ReportObject = List.Find(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
+                If o Is Nothing Then Throw New IndexOutOfRangeException("Invalid report object name.")
+                Return o
+            End Get
+        End Property
+    End Class
+
+    Public Class SectionFormat
+        Public Property EnableSuppress As Boolean
+    End Class
+
+    Public Class Section
+        Public Property Name As String
+        Public ReadOnly Property SectionFormat As New SectionFormat
+        Friend ReadOnly Objects As New List(Of ReportObject)
+        Friend DetailColumns As String()
+    End Class
+
+    Public Class Sections
+        Friend ReadOnly List As New List(Of Section)
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As Section
+            Get
+                Return List(index)
+            End Get
+        End Property
+    End Class
+
+    Public Class ReportDefinition
+        Public ReadOnly Property ReportObjects As New ReportObjects
+        Public ReadOnly Property Sections As New Sections
+    End Class
+
+    Public Class FormatEngine
+        Private ReadOnly mReport As ReportDocument
+
+        Friend Sub New(ByVal report As ReportDocument)
+            mReport = report
+        End Sub
+
+        Public Function GetLastPageNumber(ByVal reqContext As CrystalDecisions.Shared.ReportPageRequestContext) As Integer
+            Dim rows As Integer = If(mReport.Data Is Nothing, 0, mReport.Data.Rows.Count)
+            Return Math.Max(1, CInt(Math.Ceiling(rows / ReportDocument.RowsPerPage)))
+        End Function
+    End Class
+
+    Public Class PrintOptions
+        Public Property PrinterName As String = ""
+    End Class
+
+    Public Class ReportDocument
+        Public Const RowsPerPage As Integer = 15
+        Public ReadOnly Property ReportDefinition As New ReportDefinition
+        Public ReadOnly Property PrintOptions As New PrintOptions
+        Public ReadOnly Property FormatEngine As FormatEngine
+        Friend Data As DataTable
+        Private ReadOnly mParameters As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+
+        Public Sub New()
+            FormatEngine = New FormatEngine(Me)
+        End Sub
+
+        Public Sub Load(ByVal filename As String)
+            Dim path As String = filename.Replace("\"c, IO.Path.DirectorySeparatorChar)
+            If Not IO.File.Exists(path) Then Throw New IO.FileNotFoundException("Load report failed.", filename)
+            Dim section As Section = Nothing
+            For Each raw As String In IO.File.ReadAllLines(path)
+                Dim line As String = raw.Trim
+                If line = "" OrElse line.StartsWith("#") Then Continue For
+                If line.StartsWith("[") Then
+                    Dim words As String() = line.Trim("["c, "]"c).Split(" "c)
+                    section = New Section With {.Name = words(1)}
+                    section.SectionFormat.EnableSuppress = words.Contains("suppressed")
+                    ReportDefinition.Sections.List.Add(section)
+                    Continue For
+                End If
+                Dim kind As String = line.Split(" "c)(0)
+                Dim rest As String = line.Substring(kind.Length).Trim
+                Select Case kind
+                    Case "Text"
+                        Dim eq As Integer = rest.IndexOf("="c)
+                        Add(section, New TextObject With {.Name = rest.Substring(0, eq).Trim, .Text = rest.Substring(eq + 1).Trim.Replace("\n", vbCrLf)})
+                    Case "Picture"
+                        Add(section, New PictureObject With {.Name = rest})
+                    Case "Parameter"
+                        mParameters(rest) = Nothing
+                    Case "Details"
+                        section.DetailColumns = rest.Split(","c).Select(Function(c) c.Trim).ToArray
+                    Case Else
+                        Throw New FormatException("Load report failed: " & raw)
+                End Select
+            Next
+        End Sub
+
+        Private Sub Add(ByVal section As Section, ByVal o As ReportObject)
+            section.Objects.Add(o)
+            ReportDefinition.ReportObjects.List.Add(o)
+        End Sub
+
+        Public Sub SetDataSource(ByVal dataSet As DataTable)
+            Data = dataSet
+        End Sub
+
+        Public Sub SetParameterValue(ByVal name As String, ByVal val As Object)
+            If Not mParameters.ContainsKey(name) Then Throw New ArgumentException("Invalid parameter field name.", name)
+            mParameters(name) = val
+        End Sub
+
+        ''' <summary>The filled report as text: each shown section's objects, then its data rows.</summary>
+        Public Function ToText() As String
+            Dim sb As New System.Text.StringBuilder
+            For Each s As Section In ReportDefinition.Sections.List
+                If s.SectionFormat.EnableSuppress Then Continue For
+                For Each o As ReportObject In s.Objects
+                    If TypeOf o Is TextObject AndAlso CType(o, TextObject).Text <> "" Then sb.AppendLine(CType(o, TextObject).Text)
+                    If TypeOf o Is PictureObject AndAlso o.Height > 0 AndAlso mParameters.ContainsKey("ImageURL") Then sb.AppendLine("[Logo: " & CStr(mParameters("ImageURL")) & "]")
+                Next
+                If s.DetailColumns IsNot Nothing AndAlso Data IsNot Nothing Then
+                    sb.AppendLine(String.Join(" | ", s.DetailColumns))
+                    For Each r As DataRow In Data.Rows
+                        sb.AppendLine(String.Join(" | ", s.DetailColumns.Select(Function(c) r(c).ToString)))
+                    Next
+                End If
+            Next
+            Return sb.ToString
+        End Function
+
+        Public Sub ExportToDisk(ByVal formatType As CrystalDecisions.Shared.ExportFormatType, ByVal fileName As String)
+            IO.File.WriteAllText(fileName, ToText())
+        End Sub
+
+        Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
+            Dim lines As String() = ToText().Split({vbCrLf}, StringSplitOptions.None)
+            Dim nextLine As Integer = 0
+            Using doc As New PrintDocument(), font As New Font(FontFamily.GenericMonospace, 9)
+                doc.PrinterSettings.PrinterName = PrintOptions.PrinterName
+                doc.PrinterSettings.Copies = CShort(nCopies)
+                doc.PrinterSettings.Collate = collated
+                AddHandler doc.PrintPage,
+                    Sub(sender, e)
+                        Dim y As Single = e.MarginBounds.Top
+                        While nextLine < lines.Length AndAlso y + font.Height <= e.MarginBounds.Bottom
+                            e.Graphics.DrawString(lines(nextLine), font, Brushes.Black, e.MarginBounds.Left, y)
+                            y += font.Height
+                            nextLine += 1
+                        End While
+                        e.HasMorePages = nextLine < lines.Length
+                    End Sub
+                doc.Print()
+            End Using
+        End Sub
+    End Class
+End Namespace
+
+Namespace CrystalDecisions.Windows.Forms
+    Public Enum ToolPanelViewType
+        None = 0
+        GroupTree = 1
+        ParameterPanel = 2
+    End Enum
+
+    ''' <summary>The page area of the viewer: a tab holding the report's text.</summary>
+    Public Class PageView
+        Inherits Control
+        Friend ReadOnly Tabs As New TabControl With {.Dock = DockStyle.Fill}
+        Friend ReadOnly Page As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill, .Font = New Font(FontFamily.GenericMonospace, 9)}
+
+        Public Sub New()
+            Dim tab As New TabPage("Main Report")
+            tab.Controls.Add(Page)
+            Tabs.TabPages.Add(tab)
+            Controls.Add(Tabs)
+        End Sub
+    End Class
+
+    Public Class CrystalReportViewer
+        Inherits UserControl
+        Private ReadOnly mPageView As New PageView With {.Dock = DockStyle.Fill}
+        Private mReportSource As Object
+
+        Public Sub New()
+            Controls.Add(mPageView)
+        End Sub
+
+        Public Property ActiveViewIndex As Integer
+        Public Property DisplayStatusBar As Boolean
+        Public Property ToolPanelView As ToolPanelViewType
+        Public Property ShowGroupTreeButton As Boolean
+        Public Property ShowCloseButton As Boolean
+        Public Property ShowCopyButton As Boolean
+        Public Property ShowGotoPageButton As Boolean
+        Public Property ShowRefreshButton As Boolean
+        Public Property ShowTextSearchButton As Boolean
+        Public Property ShowZoomButton As Boolean
+        Public Property ShowParameterPanelButton As Boolean
+        Public Property ShowExportButton As Boolean
+
+        Public Property ReportSource As Object
+            Get
+                Return mReportSource
+            End Get
+            Set(ByVal value As Object)
+                mReportSource = value
+                Refresh()
+            End Set
+        End Property
+
+        Public Sub Zoom(ByVal ZoomLevel As Integer)
+        End Sub
+
+        ''' <summary>Shows the report as it is filled now.</summary>
+        Public Overrides Sub Refresh()
+            Dim report = TryCast(mReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+            mPageView.Page.Text = If(report Is Nothing, "", report.ToText())
+            MyBase.Refresh()
+        End Sub
+    End Class
+End Namespace
