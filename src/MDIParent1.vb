@@ -9,6 +9,7 @@ Public Class MDIParent1
         CheckRegistration()
         Me.Show()
         DialogChoose.ShowDialog(Me)
+        Me.Activate()
     End Sub
 
     Private Sub MDIParent1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -7,7 +7,15 @@ Imports System.Reflection
 Module Ui
     ''' <summary>The text of each message box answered so far.</summary>
     Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Unexpected As New List(Of String)
     Private ReadOnly Pending As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+
+    ''' <summary>The program's default form instances, as My.Forms gives them to its own code.</summary>
+    Friend ReadOnly Property Forms As SyreNix.My.MyProject.MyForms
+        Get
+            Return SyreNix.My.MyProject.Forms
+        End Get
+    End Property
 
     ''' <summary>Points the program's folders at a new temporary folder and returns it.</summary>
     Public Function NewWorkspace() As String
@@ -25,6 +33,7 @@ Module Ui
         gImagePath = dir & "Image\"
         gGSTR3BPath = dir & "GSTR-3B\"
         Messages.Clear()
+        Unexpected.Clear()
         Pending.Clear()
         Return dir
     End Function
@@ -45,6 +54,22 @@ Module Ui
             End Sub))
     End Sub
 
+    ''' <summary>When the next file dialog is shown, types this file name and presses Open or Save.</summary>
+    Public Sub OnFileDialog(ByVal fileName As String)
+        Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+            Function(f) f.GetType.Name = "DialogForm",
+            Sub(f)
+                Dim all As New List(Of Control)
+                Dim walk As Action(Of Control) = Sub(c)
+                                                     all.Add(c)
+                                                     For Each child As Control In c.Controls : walk(child) : Next
+                                                 End Sub
+                walk(f)
+                all.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                all.OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+            End Sub))
+    End Sub
+
     ''' <summary>
     ''' Runs the action on this thread while a timer answers the expected dialogs in order, and
     ''' fails if one of them never came.
@@ -52,10 +77,18 @@ Module Ui
     Public Sub Run(ByVal action As Action)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   If Pending.Count = 0 Then Return
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                       If f.Visible AndAlso Pending.Peek().Key.Invoke(f) Then
-                                           Pending.Dequeue().Value.Invoke(f)
+                                       If Not f.Visible Then Continue For
+                                       If Pending.Count > 0 AndAlso Pending.Peek().Key.Invoke(f) Then
+                                           ' Posted, not run here: Mono does not tick a timer again while its Tick runs,
+                                           ' so a dialog that this answer opens could not be answered.
+                                           Dim answer As Action(Of Form) = Pending.Dequeue().Value
+                                           f.BeginInvoke(answer, f)
+                                           Exit For
+                                       ElseIf f.GetType.Name = "MessageBoxForm" Then
+                                           ' A message nobody expected: noted, answered with its first button, and failed below.
+                                           Unexpected.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                           CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())(0).PerformClick()
                                            Exit For
                                        End If
                                    Next
@@ -72,7 +105,48 @@ Module Ui
             timer.Stop()
             timer.Dispose()
         End Try
+        Assert.True(Unexpected.Count = 0, "Unexpected message: " & String.Join(" | ", Unexpected))
         Assert.True(Pending.Count = 0, Pending.Count & " expected dialog(s) never came; messages seen: " & String.Join(" | ", Messages))
+    End Sub
+
+    ''' <summary>
+    ''' A new organisation in Maharashtra, made from the format file and opened by the program's own
+    ''' MakeNewConnection, with its Organisation row saved.
+    ''' </summary>
+    Public Sub OpenNewOrganisation(Optional ByVal roundOff As String = "No")
+        NewWorkspace()
+        Dim file As String = gAppUserDataPath & "Acme.bill"
+        IO.File.Copy(gFormatDatabaseFile.Replace("\", "/"), file.Replace("\", "/"))
+        Assert.True(MakeNewConnection(file, gDBPassword))
+        DataTable_Organisation.Rows.Add()
+        Dim values As New Dictionary(Of String, String) From {
+            {"Org_Name", "Acme"}, {"GSTIN", "27AAAPL1234C1Z5"}, {"PAN", "AAAPL1234C"}, {"CIN", ""}, {"Add1", "1 Main Road"}, {"Add2", ""},
+            {"City", "Pune"}, {"State", "Maharashtra-27"}, {"PIN", "411001"}, {"LandLine", ""}, {"Mobile", "9876543210"}, {"RoundOff", roundOff},
+            {"Prefix", "INV/"}, {"Suffix", ""}, {"Jurisdiction", "Subject to Pune jurisdiction"}, {"Show_ODT_Markings", "No"},
+            {"BankName", "State Bank"}, {"AccountNumber", "12345"}, {"AccountName", "Acme"}, {"IFSC", "SBIN0000001"}, {"LogoImage", ""}, {"Declaration", "We declare that this invoice shows the actual price."}}
+        For Each kv In values
+            DataTable_Organisation.Rows(0)(kv.Key) = kv.Value
+        Next
+        DataAdapter_Organisation.Update(DataTable_Organisation)
+        LoadTables()
+    End Sub
+
+    ''' <summary>Reads one value from the open organisation's data file.</summary>
+    Public Function Query(ByVal sql As String) As Object
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & gActiveFile.Replace("\", "/")), cmd As New Mono.Data.Sqlite.SqliteCommand(sql, con)
+            con.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Whether the control itself is set visible, though its window may not be shown.</summary>
+    Public Function IsSetVisible(ByVal c As Control) As Boolean
+        Return CBool(GetType(Control).GetField("is_visible", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c))
+    End Function
+
+    ''' <summary>Clicks a link label's link as a user would.</summary>
+    Public Sub ClickLink(ByVal link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
     ''' <summary>Lets the shown forms handle their events for a while.</summary>
