@@ -129,6 +129,11 @@ Module Ui
         Next
         DataAdapter_Organisation.Update(DataTable_Organisation)
         LoadTables()
+        ' The main window comes up as at the start, its organisation chooser closed unused.
+        If Not Forms.MDIParent1.Visible Then
+            OnDialog(Of DialogChoose)(Sub(f) f.Close())
+            Run(Sub() Forms.MDIParent1.Show())
+        End If
     End Sub
 
     ''' <summary>Reads one value from the open organisation's data file.</summary>
