@@ -16,7 +16,7 @@ Public Class StartTests
             chooser = Application.OpenForms.OfType(Of DialogChoose).FirstOrDefault(Function(f) f.Visible)
         End While
         Assert.NotNull(chooser)
-        Dim main As MDIParent1 = Application.OpenForms.OfType(Of MDIParent1).Single
+        Dim main As MDIParent1 = CType(chooser.Owner, MDIParent1)
         Dim status As String = CStr(main.Invoke(Function() main.ToolStripStatusLabelVersion.Text & "|" & main.ToolStripStatusLabelRegistration.Text & "|" & main.MenuStrip.Visible))
         Assert.Equal("Version: " & gVersion & "|Not Registered|False", status)
         Assert.Equal("Acme", CStr(chooser.Invoke(Function() String.Join(",", chooser.ListViewFiles.Items.Cast(Of Object)))))
