@@ -76,7 +76,18 @@ Module Ui
     ''' </summary>
     Public Sub Run(ByVal action As Action)
         Dim timer As New Timer With {.Interval = 50}
+        Dim settled As Date = Date.MinValue
+        Dim deadline As Date = Now.AddSeconds(60)
         AddHandler timer.Tick, Sub()
+                                   ' After an answer the dialogs it closed and the forms it let go on loading settle first.
+                                   If Now < settled Then Return
+                                   ' On an error or a dialog that waits too long, the open dialogs close so the test can fail.
+                                   If Unexpected.Count > 0 OrElse Now > deadline Then
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                           f.Close()
+                                       Next
+                                       Return
+                                   End If
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If Not f.Visible Then Continue For
                                        If Pending.Count > 0 AndAlso Pending.Peek().Key.Invoke(f) Then
@@ -84,15 +95,20 @@ Module Ui
                                            ' so a dialog that this answer opens could not be answered.
                                            Dim answer As Action(Of Form) = Pending.Dequeue().Value
                                            f.BeginInvoke(answer, f)
+                                           settled = Now.AddMilliseconds(300)
                                            Exit For
                                        ElseIf f.GetType.Name = "MessageBoxForm" Then
                                            ' A message nobody expected: noted, answered with its first button, and failed below.
                                            Unexpected.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                            CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())(0).PerformClick()
+                                           settled = Now.AddMilliseconds(300)
                                            Exit For
                                        End If
                                    Next
                                End Sub
+        ' An error inside an event handler would otherwise close every window (Mono's Application.Exit).
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) Unexpected.Add(e.Exception.ToString)
+        AddHandler Application.ThreadException, onError
         timer.Start()
         Try
             action()
@@ -104,8 +120,9 @@ Module Ui
         Finally
             timer.Stop()
             timer.Dispose()
+            RemoveHandler Application.ThreadException, onError
         End Try
-        Assert.True(Unexpected.Count = 0, "Unexpected message: " & String.Join(" | ", Unexpected))
+        Assert.True(Unexpected.Count = 0, "Unexpected message or error: " & String.Join(" | ", Unexpected))
         Assert.True(Pending.Count = 0, Pending.Count & " expected dialog(s) never came; messages seen: " & String.Join(" | ", Messages))
     End Sub
 
@@ -148,6 +165,13 @@ Module Ui
     Public Function IsSetVisible(ByVal c As Control) As Boolean
         Return CBool(GetType(Control).GetField("is_visible", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c))
     End Function
+
+    ''' <summary>Picks the entry from the list, or types the text when the list lacks it.</summary>
+    Public Sub Choose(ByVal box As ComboBox, ByVal text As String)
+        box.SelectedIndex = -1
+        Dim index As Integer = box.FindStringExact(text)
+        If index >= 0 Then box.SelectedIndex = index Else box.Text = text
+    End Sub
 
     ''' <summary>Clicks a link label's link as a user would.</summary>
     Public Sub ClickLink(ByVal link As LinkLabel)

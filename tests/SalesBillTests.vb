@@ -1,0 +1,265 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+Public Class SalesBillTests
+    ''' <summary>An organisation with one customer in Delhi and one item, and a new bill opened from the menu.</summary>
+    Private Shared Function NewBill(Optional ByVal roundOff As String = "No") As FormNewInvoice
+        OpenNewOrganisation(roundOff)
+        ExecuteSQL("INSERT INTO Customers (Customer_Name, Billing_Address1, Billing_City, Billing_PIN, GSTIN_of_Billing_Address, Billing_State, Delivery_Address1, Delivery_City, Delivery_State, GSTIN_of_Delivery_Address) " &
+                   "VALUES ('Delhi Stores', '12 Park Street', 'New Delhi', '110001', '07AAAPL1234C1Z5', 'Delhi-07', '4 Ring Road', 'New Delhi', 'Delhi-07', '07AAAPL1234C1Z5')")
+        ExecuteSQL("INSERT INTO Items (Item_Code, Item_Name, Goods_Service, HSN_SAC, UOM, Unit_Price, GST_Rate, Cess_Rate) VALUES ('P1', 'Pen', 'Goods', '9608', 'NUMBERS- [NOS]', 100, 18, 0)")
+        LoadCustomers()
+        LoadItems()
+        Forms.MDIParent1.NewSalesBillToolStripMenuItem.PerformClick()
+        Dim bill As FormNewInvoice = Forms.MDIParent1.MdiChildren.OfType(Of FormNewInvoice).Last
+        Pump()
+        Return bill
+    End Function
+
+    ''' <summary>Fills the item fields and adds the line, answering whether to add another.</summary>
+    Private Shared Sub AddLine(ByVal bill As FormNewInvoice, ByVal item As String, ByVal quantity As String, Optional ByVal rate As String = Nothing, Optional ByVal price As String = Nothing, Optional ByVal cess As String = Nothing)
+        Choose(bill.ComboBoxItems, item)
+        If rate IsNot Nothing AndAlso bill.ComboBoxGS.Text = "" Then bill.ComboBoxGS.SelectedItem = "Goods"
+        If price IsNot Nothing Then bill.TextBoxUnitPrice.Text = price
+        If cess IsNot Nothing Then bill.TextBoxCessRate.Text = cess
+        If rate IsNot Nothing Then bill.ComboBoxGSTRate.SelectedItem = rate
+        If bill.ComboBoxGS.Text = "" Then bill.ComboBoxGS.SelectedItem = "Goods"
+        If bill.ComboBoxUOM.Text = "" Then bill.ComboBoxUOM.SelectedIndex = 0
+        bill.TextBoxQuantity.Text = quantity
+        OnMessage("No")
+        Run(Sub() bill.Button3.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub NewBill_SavesTheBillAndItsLinesThenShowsThePreview()
+        Dim bill As FormNewInvoice = NewBill()
+        Assert.Equal("1", bill.TextBoxInvoiceNumber.Text)
+        Choose(bill.ComboBoxCustomer, "Delhi Stores")
+        Assert.Equal("12 Park Street", bill.TextBoxBAdd1.Text)
+        Assert.Equal("4 Ring Road", bill.TextBoxDAdd1.Text)
+        Assert.StartsWith("Taxes Applicable: IGST", bill.LabelTaxesApplicable.Text)
+
+        AddLine(bill, "Pen", "2")
+        AddLine(bill, "Notebook", "1", "12.00", "50")
+        Assert.Equal("Rs. 292.00", bill.LabelTotal.Text)
+        Assert.Equal("Rupees Two Hundred Ninety Two Only", bill.LabelinWords.Text.Trim)
+        Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Notebook' AND Unit_Price = 50 AND GST_Rate = 12"))
+
+        Dim preview As String = Nothing
+        OnMessage("Yes")
+        OnDialog(Of DialogReport)(Sub(f)
+                                       preview = CType(f.CrystalReportViewer1.ReportSource, ReportDocument).ToText()
+                                       f.OK_Button.PerformClick()
+                                   End Sub)
+        Run(Sub() bill.ButtonSave.PerformClick())
+        Assert.Equal(292.0, Query("SELECT Total_Invoice_Value FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal(42.0, Query("SELECT Total_IGST FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal(0.0, Query("SELECT Total_CGST FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal("Delhi Stores", Query("SELECT Customer_Name FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal("Pen,Notebook", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
+        Assert.Contains("INV/1", preview)
+        Assert.Contains("Delhi Stores", preview)
+        Assert.Contains("Rupees Two Hundred Ninety Two Only", preview)
+        Assert.Contains("Notebook", preview)
+    End Sub
+    ''' <summary>The lines of the bill as its grid holds them.</summary>
+    Private Shared Function Lines(ByVal bill As FormNewInvoice) As DataRow()
+        Return CType(bill.DataGridView1.DataSource, DataTable).Select("", "", DataViewRowState.CurrentRows)
+    End Function
+
+    <Theory>
+    <InlineData("Delhi-07", "No", "0", "No", "100", 200.0, 36.0, 0.0, 0.0, 236.0)>
+    <InlineData("Maharashtra-27", "No", "0", "No", "100", 200.0, 0.0, 18.0, 0.0, 236.0)>
+    <InlineData("Maharashtra-27", "No", "12", "No", "100", 200.0, 0.0, 18.0, 24.0, 260.0)>
+    <InlineData("Delhi-07", "Yes", "0", "No", "100", 200.0, 36.0, 0.0, 0.0, 200.0)>
+    <InlineData("Maharashtra-27", "No", "0", "Yes", "100.3", 200.6, 0.0, 18.05, 0.0, 237.0)>
+    Public Sub AddLine_SplitsTheTaxByTheDeliveryState(ByVal deliveryState As String, ByVal reverseCharge As String, ByVal cessRate As String, ByVal roundOff As String, ByVal price As String,
+                                                      ByVal taxable As Double, ByVal igst As Double, ByVal cgst As Double, ByVal cess As Double, ByVal total As Double)
+        Dim bill As FormNewInvoice = NewBill(roundOff)
+        Choose(bill.ComboBoxCustomer, "Delhi Stores")
+        bill.ComboBoxDAddState.SelectedItem = deliveryState
+        If deliveryState <> "Delhi-07" Then bill.TextBoxDAddGSTIN.Text = ""
+        bill.ComboBoxReverseCharge.SelectedItem = reverseCharge
+        AddLine(bill, "Pen", "2", price:=price, cess:=cessRate)
+        Dim line As DataRow = Lines(bill).Single
+        Assert.Equal(taxable, CDbl(line("Taxable_Value")))
+        Assert.Equal(igst, CDbl(line("IGST")))
+        Assert.Equal(cgst, CDbl(line("CGST")))
+        Assert.Equal(cgst, CDbl(line("SGST")))
+        Assert.Equal(cess, CDbl(line("Cess")))
+        Assert.Equal(total, CDbl(line("Total_Item_Value")))
+    End Sub
+
+    <Theory>
+    <InlineData("no customer", "Enter Customer Name")>
+    <InlineData("no item", "Enter Item Name")>
+    <InlineData("bad billing GSTIN", "Check GSTIN Number of Billing Address")>
+    <InlineData("billing GSTIN of another state", "Check GSTIN Number of Billing Address. It should Match with the State that you have chosen.")>
+    <InlineData("no delivery state", "Delivery State cannot be blank.")>
+    <InlineData("export without shipping bill", "Shipping Bill Number cannot be blank")>
+    <InlineData("reverse charge without delivery GSTIN", "If it is a Reverse Charge Bill, Delivery GSTIN is mandatory")>
+    <InlineData("bad e-commerce GSTIN", "Check GSTIN Number of E-commerce")>
+    <InlineData("no quantity", "Total Taxable Value cannot be zero")>
+    Public Sub AddLine_RefusesALineThatFailsACheck(ByVal fault As String, ByVal message As String)
+        Dim bill As FormNewInvoice = NewBill()
+        If fault <> "no customer" Then Choose(bill.ComboBoxCustomer, "Delhi Stores")
+        If fault <> "no item" Then Choose(bill.ComboBoxItems, "Pen")
+        bill.TextBoxQuantity.Text = If(fault = "no quantity", "0", "1")
+        Select Case fault
+            Case "bad billing GSTIN" : bill.TextBoxBAddGSTIN.Text = "07AAAPL"
+            Case "billing GSTIN of another state" : bill.TextBoxBAddGSTIN.Text = "27AAAPL1234C1Z5"
+            Case "no delivery state" : bill.TextBoxDAddGSTIN.Text = "" : bill.ComboBoxDAddState.SelectedIndex = -1
+            Case "export without shipping bill" : bill.ComboBoxInvoiceType.SelectedIndex = 4
+            Case "reverse charge without delivery GSTIN" : bill.TextBoxDAddGSTIN.Text = "" : bill.ComboBoxReverseCharge.SelectedItem = "Yes"
+            Case "bad e-commerce GSTIN" : bill.TextBoxECOMGSTIN.Text = "07AAA"
+        End Select
+        OnMessage()
+        Run(Sub() bill.Button3.PerformClick())
+        Assert.Equal(message, Messages(0))
+        Assert.Empty(Lines(bill))
+    End Sub
+
+    <Theory>
+    <InlineData("no number", "Check Invoice Number.")>
+    <InlineData("number taken", "This invoice number already exists.")>
+    <InlineData("no items", "Enter some items for this bill.")>
+    <InlineData("vehicle without mode", "Please enter Transport Mode. e.g. Truck, Hand, Lorry etc.")>
+    Public Sub Save_RefusesABillThatFailsACheck(ByVal fault As String, ByVal message As String)
+        Dim bill As FormNewInvoice = NewBill()
+        Choose(bill.ComboBoxCustomer, "Delhi Stores")
+        If fault <> "no items" Then AddLine(bill, "Pen", "1")
+        Select Case fault
+            Case "no number" : bill.TextBoxInvoiceNumber.Text = ""
+            Case "number taken" : ExecuteSQL("INSERT INTO Invoice (Invoice_Number) VALUES (1)") : LoadInvoice()
+            Case "vehicle without mode" : bill.TextBoxVehicleNumber.Text = "MH12AB1234"
+        End Select
+        OnMessage()
+        Run(Sub() bill.ButtonSave.PerformClick())
+        Assert.Equal(message, Messages.Last)
+        Assert.Equal(If(fault = "number taken", 1L, 0L), Query("SELECT COUNT(*) FROM Invoice"))
+    End Sub
+
+    <Fact>
+    Public Sub TypedCustomer_IsSavedWithTheBill_AndADeletedLineLeavesTheTotals()
+        Dim bill As FormNewInvoice = NewBill()
+        Choose(bill.ComboBoxCustomer, "Walk-in Buyer")
+        bill.ComboBoxBAddState.SelectedItem = "Maharashtra-27"
+        ClickLink(bill.LinkLabel1)
+        Assert.Equal("Maharashtra-27", bill.ComboBoxDAddState.Text)
+        AddLine(bill, "Pen", "1")
+        AddLine(bill, "Pen", "3")
+        Assert.Equal("Rs. 472.00", bill.LabelTotal.Text)
+        bill.DataGridView1.CurrentCell = bill.DataGridView1.Rows(1).Cells("Item_Name")
+        OnMessage("Yes")
+        Run(Sub() bill.DeleteToolStripMenuItem.PerformClick())
+        Assert.Equal("Rs. 118.00", bill.LabelTotal.Text)
+
+        OnMessage("Yes")
+        OnDialog(Of DialogReport)(Sub(f) f.OK_Button.PerformClick())
+        Run(Sub() bill.ButtonSave.PerformClick())
+        Assert.Equal(1L, Query("SELECT COUNT(*) FROM Customers WHERE Customer_Name = 'Walk-in Buyer' AND Delivery_State = 'Maharashtra-27'"))
+        Assert.Equal(118.0, Query("SELECT Total_Invoice_Value FROM Invoice"))
+        Assert.Equal(1L, Query("SELECT COUNT(*) FROM Invoice_items"))
+    End Sub
+
+    <Theory>
+    <InlineData("292", "Rupees Two Hundred Ninety Two Only")>
+    <InlineData("1", "One Rupee Only")>
+    <InlineData("0.5", "No Rupees and Fifty Paisas Only")>
+    <InlineData("1001.01", "Rupees One Thousand One and One Paisa Only")>
+    <InlineData("12345678", "Rupees One Crores Twenty Three Lakhs Forty Five Thousand Six Hundred Seventy Eight Only")>
+    <InlineData("1000000000", "Digit excced Maximum limit")>
+    Public Sub AmountInWords_ReadsIndianGroups(ByVal amount As String, ByVal words As String)
+        Assert.Equal(words, String.Join(" ", CStr(numtowords(amount)).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)))
+    End Sub
+
+    ''' <summary>Previews bill 1 from the sales list's Print entry and returns the filled report.</summary>
+    Private Shared Function Preview(ByVal invoiceColumns As String, ByVal invoiceValues As String) As ReportDocument
+        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, Customer_Name, Total_Invoice_Value, Taxable_Value, Total_IGST, Total_CGST, Total_SGST, Total_Cess" & invoiceColumns & ") " &
+                   "VALUES (1, '2017-07-05', 'Delhi Stores', 118, 100, 18, 0, 0, 0" & invoiceValues & ")")
+        ExecuteSQL("INSERT INTO Invoice_items (Invoice_ID, Item_ID, Item_Name, Quantity, Unit_Price, Taxable_Value, Total_Item_Value) VALUES (1, 1, 'Pen', 1, 100, 100, 118)")
+        LoadInvoice()
+        Forms.MDIParent1.SalesBillsToolStripMenuItem.PerformClick()
+        Dim list As FormProducts = Forms.FormProducts
+        list.DataGridView1.CurrentCell = list.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Invoice_Number").Value) = "1").Cells("Invoice_Number")
+        Dim report As ReportDocument = Nothing
+        OnDialog(Of DialogReport)(Sub(f)
+                                       report = CType(f.CrystalReportViewer1.ReportSource, ReportDocument)
+                                       f.OK_Button.PerformClick()
+                                   End Sub)
+        Run(Sub() list.PrintToolStripMenuItem.PerformClick())
+        list.Close()
+        Return report
+    End Function
+
+    Private Shared Function Text(ByVal report As ReportDocument, ByVal name As String) As String
+        Return CType(report.ReportDefinition.ReportObjects.Item(name), TextObject).Text
+    End Function
+
+    <Fact>
+    Public Sub Preview_OfAPlainBill_BlanksTheExportTransportAndRegistrationLines()
+        OpenNewOrganisation()
+        Dim report As ReportDocument = Preview("", "")
+        Assert.Equal("INV/1", Text(report, "TextInvoiceNumber"))
+        Assert.Equal("Reverse Charge: Not Applicable", Text(report, "TextExportReverseCharge"))
+        Assert.Equal("", Text(report, "TextShippingBillNoCaption"))
+        Assert.Equal("", Text(report, "TextModeCaption"))
+        Assert.Equal("", Text(report, "TextRegister"))
+        Assert.Equal("Bank A/c Name: Acme   *    A/c No.: 12345   *   Bank: State Bank   *    IFSC: SBIN0000001", Text(report, "TextBank"))
+        Assert.Equal(0, report.ReportDefinition.ReportObjects.Item("Picture1").Height)
+        Assert.True(report.ReportDefinition.Sections(1).SectionFormat.EnableSuppress)
+    End Sub
+
+    <Fact>
+    Public Sub Preview_OfAnExportBillByRoad_FillsTheShippingAndTransportLines()
+        OpenNewOrganisation()
+        ExecuteSQL("UPDATE Organisation SET AccountNumber = '', Show_ODT_Markings = 'Yes'")
+        LoadOrg()
+        Dim report As ReportDocument = Preview(", Invoice_Type, Shipping_Bill_No, Shipping_Bill_Date, Port_Code, Transport_Mode, Vehicle_Number, Transporter_Name",
+                                               ", 'EXPORTS WITH PAYMENT OF GST - WPAY [05]', 'SB123', '2017-07-06', 'INBOM4', 'Truck', 'MH12AB1234', 'Fast Movers'")
+        Assert.Equal("EXPORT INVOICE", Text(report, "TextTITLE"))
+        Assert.Equal("SB123", Text(report, "TextShipBillNo"))
+        Assert.Equal("INBOM4", Text(report, "TextPortCode"))
+        Assert.Equal("Declaration: Supply meant for export with payment of IGST", Text(report, "TextExportReverseCharge"))
+        Assert.Equal("Truck", Text(report, "TextMode"))
+        Assert.Equal("Fast Movers", Text(report, "TextNameTrans"))
+        Assert.Equal("[  ] Triplicate for Supplier", Text(report, "Texttriplicate"))
+        Assert.Equal("", Text(report, "TextBank"))
+    End Sub
+
+    <Fact>
+    Public Sub Preview_OnTheSixthBillOfAnUnregisteredCopy_KeepsTheRegistrationNote()
+        OpenNewOrganisation()
+        For n As Integer = 2 To 6
+            ExecuteSQL("INSERT INTO Invoice (Invoice_Number) VALUES (" & n & ")")
+        Next
+        OnMessage()
+        Dim report As ReportDocument = Preview("", "")
+        Assert.Equal("The software is unregistered. Please register with ObbeBex.example", Messages(0))
+        Assert.NotEqual("", Text(report, "TextRegister"))
+        Assert.Contains(Text(report, "TextRegister"), report.ToText())
+    End Sub
+
+    <Fact>
+    Public Sub PreviewMenu_ExportsThePdfAndLeavesTheMailEntriesForAnUpdate()
+        OpenNewOrganisation()
+        Dim pdf As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".pdf")
+        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, Customer_Name, Total_Invoice_Value, Taxable_Value, Total_IGST, Total_CGST, Total_SGST, Total_Cess) VALUES (1, '2017-07-05', 'Delhi Stores', 118, 100, 18, 0, 0, 0)")
+        LoadInvoice()
+        Dim report As ReportDocument = Nothing
+        OnDialog(Of DialogReport)(Sub(f)
+                                       report = CType(f.CrystalReportViewer1.ReportSource, ReportDocument)
+                                       OnFileDialog(pdf)
+                                       OnDialog(Of DialogReport)(Sub(g)
+                                                                      OnMessage()
+                                                                      OnDialog(Of DialogReport)(Sub(h) h.OK_Button.PerformClick())
+                                                                      g.EMailToolStripMenuItem.PerformClick()
+                                                                  End Sub)
+                                       f.ExportToPDFToolStripMenuItem.PerformClick()
+                                   End Sub)
+        Run(Sub() DoInvoicePrint("1"))
+        Assert.Equal(report.ToText(), IO.File.ReadAllText(pdf))
+        Assert.Contains("Delhi Stores", IO.File.ReadAllText(pdf))
+        Assert.True(IO.Directory.Exists(gPDFPath.Replace("\", "/") & "Acme"))
+        Assert.Equal("This feature will be available in an update.", Messages(0))
+    End Sub
+End Class
