@@ -89,7 +89,8 @@ Module Ui
                                        Return
                                    End If
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                       If Not f.Visible Then Continue For
+                                       ' A form is answered once it is shown, that is once its Load handler has run.
+                                       If Not f.Visible OrElse Not CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)) Then Continue For
                                        If Pending.Count > 0 AndAlso Pending.Peek().Key.Invoke(f) Then
                                            ' Posted, not run here: Mono does not tick a timer again while its Tick runs,
                                            ' so a dialog that this answer opens could not be answered.
