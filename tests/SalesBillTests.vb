@@ -262,4 +262,30 @@ Public Class SalesBillTests
         Assert.True(IO.Directory.Exists(gPDFPath.Replace("\", "/") & "Acme"))
         Assert.Equal("This feature will be available in an update.", Messages(0))
     End Sub
+
+    <Fact>
+    Public Sub PreviewMenu_PrintsTheInvoiceOnTheChosenPrinter()
+        ' .ci/run sets up CUPS with its PDF printer, which writes each job to ~/PDF.
+        OpenNewOrganisation()
+        Dim folder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
+        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, Customer_Name, Total_Invoice_Value, Taxable_Value, Total_IGST, Total_CGST, Total_SGST, Total_Cess) VALUES (1, '2017-07-05', 'Delhi Stores', 118, 100, 18, 0, 0, 0)")
+        LoadInvoice()
+        OnDialog(Of DialogReport)(Sub(f)
+                                       OnPrintDialog("PDF")
+                                       OnDialog(Of DialogReport)(Sub(g) g.OK_Button.PerformClick())
+                                       f.PrintToolStripMenuItem.PerformClick()
+                                   End Sub)
+        Run(Sub() DoInvoicePrint("1"))
+        Dim printed As String = Nothing
+        Dim until As Date = Now.AddSeconds(20)
+        While printed Is Nothing AndAlso Now < until
+            Threading.Thread.Sleep(200)
+            printed = IO.Directory.GetFiles(folder).Except(before).FirstOrDefault()
+        End While
+        Threading.Thread.Sleep(500)
+        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", """" & printed & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Assert.Contains("Delhi Stores", text)
+        Assert.Contains("INV/1", text)
+    End Sub
 End Class

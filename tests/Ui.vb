@@ -70,6 +70,23 @@ Module Ui
             End Sub))
     End Sub
 
+    ''' <summary>When the next print dialog is shown, picks this printer and presses OK.</summary>
+    Public Sub OnPrintDialog(ByVal printer As String)
+        Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+            Function(f) f.GetType.Name = "DialogForm",
+            Sub(f)
+                Dim all As New List(Of Control)
+                Dim walk As Action(Of Control) = Sub(c)
+                                                     all.Add(c)
+                                                     For Each child As Control In c.Controls : walk(child) : Next
+                                                 End Sub
+                walk(f)
+                Dim printers As ComboBox = all.OfType(Of ComboBox).First(Function(c) c.Items.Contains(printer))
+                printers.SelectedItem = printer
+                all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+            End Sub))
+    End Sub
+
     ''' <summary>
     ''' Runs the action on this thread while a timer answers the expected dialogs in order, and
     ''' fails if one of them never came.
