@@ -54,17 +54,21 @@ Module Ui
             End Sub))
     End Sub
 
+    ''' <summary>The control and every control inside it.</summary>
+    Private Function Descendants(ByVal c As Control) As List(Of Control)
+        Dim all As New List(Of Control) From {c}
+        For Each child As Control In c.Controls
+            all.AddRange(Descendants(child))
+        Next
+        Return all
+    End Function
+
     ''' <summary>When the next file dialog is shown, types this file name and presses Open or Save.</summary>
     Public Sub OnFileDialog(ByVal fileName As String)
         Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType.Name = "DialogForm",
             Sub(f)
-                Dim all As New List(Of Control)
-                Dim walk As Action(Of Control) = Sub(c)
-                                                     all.Add(c)
-                                                     For Each child As Control In c.Controls : walk(child) : Next
-                                                 End Sub
-                walk(f)
+                Dim all As List(Of Control) = Descendants(f)
                 all.OfType(Of ComboBox).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
                 all.OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
             End Sub))
@@ -75,12 +79,7 @@ Module Ui
         Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType.Name = "DialogForm",
             Sub(f)
-                Dim all As New List(Of Control)
-                Dim walk As Action(Of Control) = Sub(c)
-                                                     all.Add(c)
-                                                     For Each child As Control In c.Controls : walk(child) : Next
-                                                 End Sub
-                walk(f)
+                Dim all As List(Of Control) = Descendants(f)
                 Dim printers As ComboBox = all.OfType(Of ComboBox).First(Function(c) c.Items.Contains(printer))
                 printers.SelectedItem = printer
                 all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
