@@ -13,14 +13,7 @@ Imports System.Drawing.Printing
 
 Namespace CrystalDecisions.Shared
     Public Enum ExportFormatType
-        NoFormat = 0
-        CrystalReport = 1
-        RichText = 2
-        WordForWindows = 3
-        Excel = 4
         PortableDocFormat = 5
-        HTML32 = 6
-        HTML40 = 7
     End Enum
 
     Public Class ReportPageRequestContext
@@ -156,7 +149,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Sub
 
         ''' <summary>The filled report as text: each shown section's objects, then its data rows.</summary>
-        Public Function ToText() As String
+        Friend Function ToText() As String
             Dim sb As New System.Text.StringBuilder
             For Each s As Section In ReportDefinition.Sections.List
                 If s.SectionFormat.EnableSuppress Then Continue For
@@ -204,8 +197,6 @@ End Namespace
 Namespace CrystalDecisions.Windows.Forms
     Public Enum ToolPanelViewType
         None = 0
-        GroupTree = 1
-        ParameterPanel = 2
     End Enum
 
     ''' <summary>The page area of the viewer: a tab holding the report's text.</summary>

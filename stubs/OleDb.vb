@@ -10,9 +10,6 @@ Public Class OleDbConnection
     Private mConnectionString As String
     Friend Sqlite As SqliteConnection
 
-    Public Sub New()
-    End Sub
-
     Public Sub New(ByVal connectionString As String)
         mConnectionString = connectionString
     End Sub

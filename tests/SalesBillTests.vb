@@ -47,7 +47,7 @@ Public Class SalesBillTests
         Dim preview As String = Nothing
         OnMessage("Yes")
         OnDialog(Of DialogReport)(Sub(f)
-                                       preview = CType(f.CrystalReportViewer1.ReportSource, ReportDocument).ToText()
+                                       preview = Exported(CType(f.CrystalReportViewer1.ReportSource, ReportDocument))
                                        f.OK_Button.PerformClick()
                                    End Sub)
         Run(Sub() bill.ButtonSave.PerformClick())
@@ -191,6 +191,13 @@ Public Class SalesBillTests
         Return report
     End Function
 
+    ''' <summary>The filled report as the stand-in writes it out.</summary>
+    Private Shared Function Exported(ByVal report As ReportDocument) As String
+        Dim file As String = IO.Path.GetTempFileName()
+        report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, file)
+        Return IO.File.ReadAllText(file)
+    End Function
+
     Private Shared Function Text(ByVal report As ReportDocument, ByVal name As String) As String
         Return CType(report.ReportDefinition.ReportObjects.Item(name), TextObject).Text
     End Function
@@ -236,7 +243,7 @@ Public Class SalesBillTests
         Dim report As ReportDocument = Preview("", "")
         Assert.Equal("The software is unregistered. Please register with ObbeBex.example", Messages(0))
         Assert.NotEqual("", Text(report, "TextRegister"))
-        Assert.Contains(Text(report, "TextRegister"), report.ToText())
+        Assert.Contains(Text(report, "TextRegister"), Exported(report))
     End Sub
 
     <Fact>
@@ -257,7 +264,7 @@ Public Class SalesBillTests
                                        f.ExportToPDFToolStripMenuItem.PerformClick()
                                    End Sub)
         Run(Sub() DoInvoicePrint("1"))
-        Assert.Equal(report.ToText(), IO.File.ReadAllText(pdf))
+        Assert.Equal(Exported(report), IO.File.ReadAllText(pdf))
         Assert.Contains("Delhi Stores", IO.File.ReadAllText(pdf))
         Assert.True(IO.Directory.Exists(gPDFPath.Replace("\", "/") & "Acme"))
         Assert.Equal("This feature will be available in an update.", Messages(0))
