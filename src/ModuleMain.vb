@@ -118,6 +118,9 @@ Module ModuleMain
 
 #Region "Make, Delete Connection"
     Public Sub Main()
+        ' As on Windows, an error in an event handler is shown and the program goes on; Mono's
+        ' default would close every window.
+        AddHandler Application.ThreadException, Sub(sender, e) MsgBox(e.Exception.Message, MsgBoxStyle.Critical, gProductName)
         Application.Run(MDIParent1)
     End Sub
     Function MakeNewConnection(ByVal DBFile As String, ByVal DatabasePassword As String) As Boolean
