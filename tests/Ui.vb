@@ -48,11 +48,19 @@ Module Ui
         Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType.Name = "MessageBoxForm",
             Sub(f)
-                Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                Dim buttons = CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())
-                buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = button).PerformClick()
+                Messages.Add(MessageText(f))
+                MessageButtons(f).First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = button).PerformClick()
             End Sub))
     End Sub
+
+    ''' <summary>The text of one of Mono's message boxes.</summary>
+    Private Function MessageText(ByVal box As Form) As String
+        Return CStr(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+    End Function
+
+    Private Function MessageButtons(ByVal box As Form) As Button()
+        Return CType(box.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), Button())
+    End Function
 
     ''' <summary>The control and every control inside it.</summary>
     Private Function Descendants(ByVal c As Control) As List(Of Control)
@@ -116,8 +124,8 @@ Module Ui
                                            Exit For
                                        ElseIf f.GetType.Name = "MessageBoxForm" Then
                                            ' A message nobody expected: noted, answered with its first button, and failed below.
-                                           Unexpected.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                           CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button())(0).PerformClick()
+                                           Unexpected.Add(MessageText(f))
+                                           MessageButtons(f)(0).PerformClick()
                                            settled = Now.AddMilliseconds(300)
                                            Exit For
                                        End If
