@@ -13,7 +13,7 @@ Public Class StartTests
         Dim until As Date = Now.AddSeconds(30)
         While chooser Is Nothing AndAlso Now < until
             Thread.Sleep(100)
-            chooser = Application.OpenForms.OfType(Of DialogChoose).FirstOrDefault(Function(f) f.Visible)
+            chooser = Application.OpenForms.OfType(Of DialogChoose).FirstOrDefault(AddressOf IsShown)
         End While
         Assert.NotNull(chooser)
         Dim main As MDIParent1 = CType(chooser.Owner, MDIParent1)

@@ -53,6 +53,11 @@ Module Ui
             End Sub))
     End Sub
 
+    ''' <summary>Whether the form is on screen with its Load handler run (Mono shows it while loading).</summary>
+    Public Function IsShown(ByVal f As Form) As Boolean
+        Return f.Visible AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
     ''' <summary>The text of one of Mono's message boxes.</summary>
     Private Function MessageText(ByVal box As Form) As String
         Return CStr(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
@@ -114,7 +119,7 @@ Module Ui
                                    End If
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        ' A form is answered once it is shown, that is once its Load handler has run.
-                                       If Not f.Visible OrElse Not CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)) Then Continue For
+                                       If Not IsShown(f) Then Continue For
                                        If Pending.Count > 0 AndAlso Pending.Peek().Key.Invoke(f) Then
                                            ' Posted, not run here: Mono does not tick a timer again while its Tick runs,
                                            ' so a dialog that this answer opens could not be answered.
