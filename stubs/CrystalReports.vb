@@ -52,7 +52,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class Section
-        Public Property Name As String
         Public ReadOnly Property SectionFormat As New SectionFormat
         Friend ReadOnly Objects As New List(Of ReportObject)
         Friend DetailColumns As String()
@@ -111,7 +110,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 If line = "" OrElse line.StartsWith("#") Then Continue For
                 If line.StartsWith("[") Then
                     Dim words As String() = line.Trim("["c, "]"c).Split(" "c)
-                    section = New Section With {.Name = words(1)}
+                    section = New Section
                     section.SectionFormat.EnableSuppress = words.Contains("suppressed")
                     ReportDefinition.Sections.List.Add(section)
                     Continue For
