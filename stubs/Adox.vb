@@ -126,7 +126,6 @@ Namespace ADOX
                 cmd.ExecuteNonQuery()
             End Using
             mTable.Exists = True
-            mList.Add(Column.FromDeclared(Item, Column.Declared(Type, DefinedSize)))
         End Sub
     End Class
 
