@@ -103,7 +103,9 @@ Public Class DialogCustomerMaster
 
         LoadCustomers()
         ComboBoxBAddState.Text = ""
+        ComboBoxBAddState.SelectedIndex = -1
         ComboBoxDAddState.Text = ""
+        ComboBoxDAddState.SelectedIndex = -1
         TextBoxBAdd1.Text = ""
         TextBoxBAdd2.Text = ""
         TextBoxBAdd3.Text = ""

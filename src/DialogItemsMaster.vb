@@ -50,8 +50,10 @@ Public Class DialogItemsMaster
             TextBoxHSN.Text = ""
             TextBoxHSNDesc.Text = ""
             ComboBoxUOM.Text = ""
+            ComboBoxUOM.SelectedIndex = -1
             TextBoxPrice.Text = ""
             ComboBoxGSTRate.Text = ""
+            ComboBoxGSTRate.SelectedIndex = -1
             TextBoxCess.Text = ""
             ' Tells the caller the item was saved.
             Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -32,7 +32,9 @@ Partial Public Class FormNewInvoice
         ' Binding a DataSource selects the first row, so the text is cleared to start with no
         ' customer or item shown.
         ComboBoxCustomer.Text = ""
+        ComboBoxCustomer.SelectedIndex = -1
         ComboBoxItems.Text = ""
+        ComboBoxItems.SelectedIndex = -1
         For i = 0 To TmpItemDatatablePrePopulate.Rows.Count - 1
 
             ' A DataRow belongs to one table, so the row is copied by its ItemArray; this needs

@@ -46,7 +46,7 @@ Partial Public Class FormNewInvoice
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Delivery_State") = tmpdatatable.Rows(0).Item("Delivery_State")
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Delivery_Country") = tmpdatatable.Rows(0).Item("Delivery_Country")
 
-        DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_Price") = SumGridCol("Unit_Price")
+        DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_Price") = PriceXQuanity()
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_Discount") = SumGridCol("Discount_Value")
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Taxable_Value") = SumGridCol("Taxable_Value")
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_CGST") = SumGridCol("CGST")
@@ -287,6 +287,7 @@ Partial Public Class FormNewInvoice
             TmpDataTable_Item.Rows(0).Item("Cess_Rate") = ToNumber(TextBoxCessRate.Text)
             DataTable_Items.Rows.Add(TmpDataTable_Item.Rows(0).ItemArray)
             DataAdapter_Items.Update(DataTable_Items)
+            LoadItems()
         Else
             ' Single quotes are doubled so a name containing an apostrophe still forms a valid
             ' Select filter. Only the first matching row is updated. With no match, the catalogue
@@ -312,6 +313,7 @@ Partial Public Class FormNewInvoice
         TmpItemDatatablePrePopulate.Clear()
         TmpItemDatatablePrePopulate.Rows.Add()
 
+        ClearItems()
         LoadTotalValues()
 
 

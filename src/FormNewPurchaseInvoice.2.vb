@@ -35,7 +35,9 @@ Partial Class FormNewPurchaseInvoice
         ' Clearing the text after binding leaves no customer shown as selected when the form
         ' opens.
         ComboBoxCustomer.Text = ""
+        ComboBoxCustomer.SelectedIndex = -1
         ComboBoxItems.Text = ""
+        ComboBoxItems.SelectedIndex = -1
 
         For i = 0 To TmpItemDatatablePrePopulate.Rows.Count - 1
             DataTable_Purchase_Invoice_items.Rows.Add(TmpItemDatatablePrePopulate.Rows(i).ItemArray)

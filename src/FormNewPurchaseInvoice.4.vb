@@ -36,7 +36,7 @@ Partial Public Class FormNewPurchaseInvoice
         ' end in their two-digit code, e.g. "Maharashtra - 27" gives "27".
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Billing_State_Code") = Mid(tmpdatatable.Rows(0).Item("Billing_State"), Len(tmpdatatable.Rows(0).Item("Billing_State")) - 1)
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Billing_Country") = tmpdatatable.Rows(0).Item("Billing_Country")
-        DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_Price") = SumGridCol("Unit_Price")
+        DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_Price") = PriceXQuanity()
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_Discount") = SumGridCol("Discount_Value")
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Taxable_Value") = SumGridCol("Taxable_Value")
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_CGST") = SumGridCol("CGST")
@@ -256,6 +256,7 @@ Partial Public Class FormNewPurchaseInvoice
 
             ModuleMain.DataTable_Items.Rows.Add(dtAddItem.Rows(0).ItemArray)
             ModuleMain.DataAdapter_Items.Update(ModuleMain.DataTable_Items)
+            LoadItems()
 
         Else
 

@@ -221,6 +221,7 @@ Public Class FormProducts
         'To refresh datagridview: Reload form
         Me.Controls.Clear() 'Delete all items from controls collection.
         InitializeComponent()
+        Me.Tag = WhichList
         ' The Load handler does not use its arguments, so passing e for both is enough to bind the
         ' data again and set the titles.
         FormProducts_Load(e, e)

@@ -139,6 +139,7 @@ Module ModuleMain
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical)
             Application.Restart()
+            End
             Return False
         End Try
     End Function
@@ -164,6 +165,7 @@ Module ModuleMain
             DataAdapter_Admin.Update(DataTable_Admin)
             MsgBox("Application has updated the database and needs to restart.", vbInformation, gProductName)
             Application.Restart()
+            End
         End If
 
         'Load Invoice

@@ -27,6 +27,15 @@ Public Class ListTests
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Customers WHERE Customer_Name = 'Delhi Stores' AND Billing_State = 'Delhi-07' AND Billing_State_Code = '07' " &
                                "AND Delivery_Address1 = '12 Park Street' AND Delivery_State = 'Delhi-07' AND GSTIN_of_Delivery_Address = '07AAAPL1234C1Z5' AND Delivery_Country = 'INDIA-IN'"))
         Assert.Equal("Delhi Stores", DataTable_Customers.Rows(0)("Customer_Name"))
+
+        ' The next Add New starts with no state chosen.
+        Dim states As Integer() = Nothing
+        OnDialog(Of DialogCustomerMaster)(Sub(f)
+                                               states = {f.ComboBoxBAddState.SelectedIndex, f.ComboBoxDAddState.SelectedIndex}
+                                               f.Cancel_Button.PerformClick()
+                                           End Sub)
+        Run(Sub() list.ButtonAddNew.PerformClick())
+        Assert.Equal({-1, -1}, states)
         list.Close()
     End Sub
 
@@ -69,6 +78,15 @@ Public Class ListTests
         Run(Sub() list.ButtonAddNew.PerformClick())
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Code = 'P1' AND Item_Name = 'Pen' AND HSN_SAC = '9608' AND Unit_Price = 12.5 AND GST_Rate = 18 AND Cess_Rate = 0 AND Goods_Service = 'Goods' AND UOM = 'BAG- [BAG]'"))
         Assert.Equal(1, DataTable_Items.Rows.Count)
+
+        ' The next Add New starts with no unit or rate chosen.
+        Dim choices As Integer() = Nothing
+        OnDialog(Of DialogItemsMaster)(Sub(f)
+                                            choices = {f.ComboBoxUOM.SelectedIndex, f.ComboBoxGSTRate.SelectedIndex}
+                                            f.Cancel_Button.PerformClick()
+                                        End Sub)
+        Run(Sub() list.ButtonAddNew.PerformClick())
+        Assert.Equal({-1, -1}, choices)
         list.Close()
     End Sub
 
@@ -115,6 +133,9 @@ Public Class ListTests
         list.RefreshToolStripMenuItem.PerformClick()
         Assert.False(list.DataGridView1.Columns(0).Visible)
         Assert.Equal({"Ink", "Nib"}, list.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("Item_Name").Value.ToString))
+        ' Add New still knows its list after the refresh.
+        OnDialog(Of DialogItemsMaster)(Sub(f) f.Cancel_Button.PerformClick())
+        Run(Sub() list.ButtonAddNew.PerformClick())
         list.Close()
     End Sub
 

@@ -41,7 +41,9 @@ Public Class PurchaseBillTests
 
         AddLine(bill, "Pen", "2")
         AddLine(bill, "Stapler", "1", "50", "12.00")
-        Assert.Equal("Rs. 292.00", bill.LabelTotal.Text)
+        ' The new item, used again, is found in the catalogue and updated there.
+        AddLine(bill, "Stapler", "1")
+        Assert.Equal("Rs. 348.00", bill.LabelTotal.Text)
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Stapler' AND Unit_Price = 50 AND GST_Rate = 12"))
 
         OnMessage("Yes")
@@ -49,8 +51,8 @@ Public Class PurchaseBillTests
         Run(Sub() bill.ButtonSave.PerformClick())
         Assert.Equal("Purchase Bill Saved", Messages.Last)
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Purchase_Invoice WHERE Counter_ID = 1 AND Supplier_Invoice_Number = 'D-501' AND Customer_Name = 'Delhi Mills' " &
-                               "AND Total_IGST = 42 AND Total_Invoice_Value = 292 AND Is_Import_Invoice = 'Yes' AND Shipping_Bill_No = 'BE7788' AND Port_Code = 'INNSA1' AND Billing_State_Code = 7"))
-        Assert.Equal("Pen,Stapler", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Purchase_Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
+                               "AND Total_IGST = 48 AND Total_Invoice_Value = 348 AND Total_Price = 300 AND Is_Import_Invoice = 'Yes' AND Shipping_Bill_No = 'BE7788' AND Port_Code = 'INNSA1' AND Billing_State_Code = 7"))
+        Assert.Equal("Pen,Stapler,Stapler", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Purchase_Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
         Assert.False(bill.Visible)
     End Sub
 

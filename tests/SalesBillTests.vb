@@ -16,8 +16,9 @@ Public Class SalesBillTests
     End Function
 
     ''' <summary>Fills the item fields and adds the line, answering whether to add another.</summary>
-    Private Shared Sub AddLine(ByVal bill As FormNewInvoice, ByVal item As String, ByVal quantity As String, Optional ByVal rate As String = Nothing, Optional ByVal price As String = Nothing, Optional ByVal cess As String = Nothing)
+    Private Shared Sub AddLine(ByVal bill As FormNewInvoice, ByVal item As String, ByVal quantity As String, Optional ByVal rate As String = Nothing, Optional ByVal price As String = Nothing, Optional ByVal cess As String = Nothing, Optional ByVal discount As String = Nothing)
         Choose(bill.ComboBoxItems, item)
+        If discount IsNot Nothing Then bill.TextBoxDiscountValue.Text = discount
         If rate IsNot Nothing AndAlso bill.ComboBoxGS.Text = "" Then bill.ComboBoxGS.SelectedItem = "Goods"
         If price IsNot Nothing Then bill.TextBoxUnitPrice.Text = price
         If cess IsNot Nothing Then bill.TextBoxCessRate.Text = cess
@@ -33,6 +34,7 @@ Public Class SalesBillTests
     Public Sub NewBill_SavesTheBillAndItsLinesThenShowsThePreview()
         Dim bill As FormNewInvoice = NewBill()
         Assert.Equal("1", bill.TextBoxInvoiceNumber.Text)
+        Assert.Equal({-1, -1}, {bill.ComboBoxCustomer.SelectedIndex, bill.ComboBoxItems.SelectedIndex})
         Choose(bill.ComboBoxCustomer, "Delhi Stores")
         Assert.Equal("12 Park Street", bill.TextBoxBAdd1.Text)
         Assert.Equal("4 Ring Road", bill.TextBoxDAdd1.Text)
@@ -40,8 +42,10 @@ Public Class SalesBillTests
 
         AddLine(bill, "Pen", "2")
         AddLine(bill, "Notebook", "1", "12.00", "50")
-        Assert.Equal("Rs. 292.00", bill.LabelTotal.Text)
-        Assert.Equal("Rupees Two Hundred Ninety Two Only", bill.LabelinWords.Text.Trim)
+        ' The new item, used again, is found in the catalogue and updated there.
+        AddLine(bill, "Notebook", "1")
+        Assert.Equal("Rs. 348.00", bill.LabelTotal.Text)
+        Assert.Equal("Rupees Three Hundred Forty Eight Only", bill.LabelinWords.Text.Trim)
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Notebook' AND Unit_Price = 50 AND GST_Rate = 12"))
 
         Dim preview As String = Nothing
@@ -51,14 +55,15 @@ Public Class SalesBillTests
                                        f.OK_Button.PerformClick()
                                    End Sub)
         Run(Sub() bill.ButtonSave.PerformClick())
-        Assert.Equal(292.0, Query("SELECT Total_Invoice_Value FROM Invoice WHERE Invoice_Number = 1"))
-        Assert.Equal(42.0, Query("SELECT Total_IGST FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal(348.0, Query("SELECT Total_Invoice_Value FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal(300.0, Query("SELECT Total_Price FROM Invoice WHERE Invoice_Number = 1"))
+        Assert.Equal(48.0, Query("SELECT Total_IGST FROM Invoice WHERE Invoice_Number = 1"))
         Assert.Equal(0.0, Query("SELECT Total_CGST FROM Invoice WHERE Invoice_Number = 1"))
         Assert.Equal("Delhi Stores", Query("SELECT Customer_Name FROM Invoice WHERE Invoice_Number = 1"))
-        Assert.Equal("Pen,Notebook", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
+        Assert.Equal("Pen,Notebook,Notebook", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
         Assert.Contains("INV/1", preview)
         Assert.Contains("Delhi Stores", preview)
-        Assert.Contains("Rupees Two Hundred Ninety Two Only", preview)
+        Assert.Contains("Rupees Three Hundred Forty Eight Only", preview)
         Assert.Contains("Notebook", preview)
     End Sub
     ''' <summary>The lines of the bill as its grid holds them.</summary>
@@ -145,19 +150,21 @@ Public Class SalesBillTests
         bill.ComboBoxBAddState.SelectedItem = "Maharashtra-27"
         ClickLink(bill.LinkLabel1)
         Assert.Equal("Maharashtra-27", bill.ComboBoxDAddState.Text)
-        AddLine(bill, "Pen", "1")
+        AddLine(bill, "Pen", "1", discount:="10")
         AddLine(bill, "Pen", "3")
-        Assert.Equal("Rs. 472.00", bill.LabelTotal.Text)
+        ' The first line's discount is not carried to the next.
+        Assert.Equal(300.0, CDbl(Lines(bill)(1)("Taxable_Value")))
+        Assert.Equal("Rs. 460.20", bill.LabelTotal.Text)
         bill.DataGridView1.CurrentCell = bill.DataGridView1.Rows(1).Cells("Item_Name")
         OnMessage("Yes")
         Run(Sub() bill.DeleteToolStripMenuItem.PerformClick())
-        Assert.Equal("Rs. 118.00", bill.LabelTotal.Text)
+        Assert.Equal("Rs. 106.20", bill.LabelTotal.Text)
 
         OnMessage("Yes")
         OnDialog(Of DialogReport)(Sub(f) f.OK_Button.PerformClick())
         Run(Sub() bill.ButtonSave.PerformClick())
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Customers WHERE Customer_Name = 'Walk-in Buyer' AND Delivery_State = 'Maharashtra-27'"))
-        Assert.Equal(118.0, Query("SELECT Total_Invoice_Value FROM Invoice"))
+        Assert.Equal(106.2, Query("SELECT Total_Invoice_Value FROM Invoice"))
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Invoice_items"))
     End Sub
 
