@@ -7,7 +7,9 @@
 '   Details Col1, Col2, ...    where the data rows are listed, with these columns
 '   # ...                      a comment
 ' The filled report is text: each shown section's text objects and the data rows. A page holds
-' RowsPerPage data rows. Only the members the program calls are present.
+' RowsPerPage data rows. It is exported as a PDF file of plain text pages in Courier, and printed
+' as plain text; a line too long for the page is wrapped. Only the members the program calls are
+' present.
 Imports System.Drawing
 Imports System.Drawing.Printing
 
@@ -166,12 +168,59 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return sb.ToString
         End Function
 
+        ''' <summary>The lines of the filled report, each longer than width characters wrapped, at a space where it has one.</summary>
+        Friend Function TextLines(ByVal width As Integer) As List(Of String)
+            Dim fitted As New List(Of String)
+            For Each line As String In ToText().Split({vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+                While line.Length > width
+                    Dim cut As Integer = line.LastIndexOf(" "c, width)
+                    If cut <= 0 Then cut = width
+                    fitted.Add(line.Substring(0, cut).TrimEnd)
+                    line = line.Substring(cut).TrimStart
+                End While
+                fitted.Add(line)
+            Next
+            Return fitted
+        End Function
+
+        ''' <summary>Writes the filled report as a PDF file: A4 pages of Courier 9 pt text, 70 lines of 96 characters a page.</summary>
         Public Sub ExportToDisk(ByVal formatType As CrystalDecisions.Shared.ExportFormatType, ByVal fileName As String)
-            IO.File.WriteAllText(fileName, ToText())
+            Const LinesPerPage As Integer = 70
+            Dim lines As List(Of String) = TextLines(96)
+            Dim objects As New List(Of String) From {"<< /Type /Catalog /Pages 2 0 R >>", "", "<< /Type /Font /Subtype /Type1 /BaseFont /Courier /Encoding /WinAnsiEncoding >>"}
+            Dim pages As New List(Of String)
+            For first As Integer = 0 To lines.Count - 1 Step LinesPerPage
+                ' Each ' operator moves down one 11 pt line and shows a string, from a 36 pt margin.
+                Dim content As New System.Text.StringBuilder("BT /F1 9 Tf 11 TL 36 806 Td")
+                For Each line As String In lines.Skip(first).Take(LinesPerPage)
+                    ' A character beyond Latin-1 has no Courier glyph; \, ( and ) are escaped in a PDF string.
+                    Dim shown As New String(line.Select(Function(c) If(AscW(c) > 255, "?"c, c)).ToArray)
+                    content.Append(" (").Append(shown.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)")).Append(") '")
+                Next
+                content.Append(" ET")
+                objects.Add("<< /Length " & content.Length & " >>" & vbLf & "stream" & vbLf & content.ToString & vbLf & "endstream")
+                objects.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R >> >> /Contents " & objects.Count & " 0 R >>")
+                pages.Add(objects.Count & " 0 R")
+            Next
+            objects(1) = "<< /Type /Pages /Kids [" & String.Join(" ", pages) & "] /Count " & pages.Count & " >>"
+            ' Every character is one byte in Latin-1, so the text's offsets are the file's.
+            Dim pdf As New System.Text.StringBuilder("%PDF-1.4" & vbLf)
+            Dim offsets As New List(Of Integer)
+            For i As Integer = 0 To objects.Count - 1
+                offsets.Add(pdf.Length)
+                pdf.Append(i + 1).Append(" 0 obj" & vbLf).Append(objects(i)).Append(vbLf & "endobj" & vbLf)
+            Next
+            Dim xref As Integer = pdf.Length
+            pdf.Append("xref" & vbLf & "0 ").Append(objects.Count + 1).Append(vbLf & "0000000000 65535 f " & vbLf)
+            For Each offset As Integer In offsets
+                pdf.Append(offset.ToString("D10")).Append(" 00000 n " & vbLf)
+            Next
+            pdf.Append("trailer" & vbLf & "<< /Size ").Append(objects.Count + 1).Append(" /Root 1 0 R >>" & vbLf & "startxref" & vbLf).Append(xref).Append(vbLf & "%%EOF" & vbLf)
+            IO.File.WriteAllBytes(fileName, System.Text.Encoding.GetEncoding("iso-8859-1").GetBytes(pdf.ToString))
         End Sub
 
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
-            Dim lines As String() = ToText().Split({vbCrLf}, StringSplitOptions.None)
+            Dim lines As List(Of String) = Nothing
             Dim nextLine As Integer = 0
             Using doc As New PrintDocument(), font As New Font(FontFamily.GenericMonospace, 9)
                 doc.PrinterSettings.PrinterName = PrintOptions.PrinterName
@@ -179,13 +228,19 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 doc.PrinterSettings.Collate = collated
                 AddHandler doc.PrintPage,
                     Sub(sender, e)
-                        Dim y As Single = e.MarginBounds.Top
-                        While nextLine < lines.Length AndAlso y + font.Height <= e.MarginBounds.Bottom
-                            e.Graphics.DrawString(lines(nextLine), font, Brushes.Black, e.MarginBounds.Left, y)
-                            y += font.Height
+                        ' In points: Mono's printing places text in points whatever the page unit.
+                        e.Graphics.PageUnit = GraphicsUnit.Point
+                        Dim area As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+                        ' As many characters a line as the margins' width holds.
+                        If lines Is Nothing Then lines = TextLines(CInt(Math.Floor(area.Width * 100 / e.Graphics.MeasureString(New String("M"c, 100), font, PointF.Empty, StringFormat.GenericTypographic).Width)))
+                        Dim lineHeight As Single = font.GetHeight(e.Graphics)
+                        Dim y As Single = area.Top
+                        While nextLine < lines.Count AndAlso y + lineHeight <= area.Bottom
+                            e.Graphics.DrawString(lines(nextLine), font, Brushes.Black, area.Left, y)
+                            y += lineHeight
                             nextLine += 1
                         End While
-                        e.HasMorePages = nextLine < lines.Length
+                        e.HasMorePages = nextLine < lines.Count
                     End Sub
                 doc.Print()
             End Using

@@ -198,12 +198,34 @@ Public Class SalesBillTests
         Return report
     End Function
 
-    ''' <summary>The filled report as the stand-in writes it out.</summary>
+    ''' <summary>The filled report as the stand-in exports it, read back from the PDF file.</summary>
     Private Shared Function Exported(ByVal report As ReportDocument) As String
         Dim file As String = IO.Path.GetTempFileName()
         report.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, file)
-        Return IO.File.ReadAllText(file)
+        Return String.Join(vbLf, PdfLines(file))
     End Function
+
+    ''' <summary>The lines of a PDF file's text, as pdftotext reads them.</summary>
+    Private Shared Function PdfLines(ByVal file As String) As String()
+        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", """" & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Return text.Split({vbLf}, StringSplitOptions.None).Select(Function(l) l.Trim).ToArray
+    End Function
+
+    ''' <summary>Saves bill 1 to Delhi Stores, for 177.00 in all, with two lines.</summary>
+    Private Shared Sub SaveBill()
+        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, Customer_Name, Total_Invoice_Value, Taxable_Value, Total_IGST, Total_CGST, Total_SGST, Total_Cess) VALUES (1, '2017-07-05', 'Delhi Stores', 177, 150, 27, 0, 0, 0)")
+        ExecuteSQL("INSERT INTO Invoice_items (Invoice_ID, Item_ID, Item_Name, HSN_SAC, Quantity, UOM, Unit_Price, Discount_Value, Taxable_Value, GST_Rate, IGST, CGST, SGST, Cess, Total_Item_Value) " &
+                   "VALUES (1, 1, 'Ball Pen', '9608', 1, 'NUMBERS- [NOS]', 100, 0, 100, 18, 18, 0, 0, 0, 118), (1, 2, 'Ink Bottle', '3215', 1, 'BOTTLES- [BTL]', 50, 0, 50, 18, 9, 0, 0, 0, 59)")
+        LoadInvoice()
+    End Sub
+
+    ''' <summary>The customer, each item's name and the bill's total are found, each on a line of the text.</summary>
+    Private Shared Sub AssertReadsAsTheBill(ByVal lines As String())
+        Assert.Contains("Delhi Stores", lines)
+        Assert.Contains(lines, Function(l) l.StartsWith("1 | Ball Pen |"))
+        Assert.Contains(lines, Function(l) l.StartsWith("2 | Ink Bottle |"))
+        Assert.Contains("177.00", lines)
+    End Sub
 
     Private Shared Function Text(ByVal report As ReportDocument, ByVal name As String) As String
         Return CType(report.ReportDefinition.ReportObjects.Item(name), TextObject).Text
@@ -257,8 +279,7 @@ Public Class SalesBillTests
     Public Sub PreviewMenu_ExportsThePdfAndLeavesTheMailEntriesForAnUpdate()
         OpenNewOrganisation()
         Dim pdf As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".pdf")
-        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, Customer_Name, Total_Invoice_Value, Taxable_Value, Total_IGST, Total_CGST, Total_SGST, Total_Cess) VALUES (1, '2017-07-05', 'Delhi Stores', 118, 100, 18, 0, 0, 0)")
-        LoadInvoice()
+        SaveBill()
         Dim report As ReportDocument = Nothing
         OnDialog(Of DialogReport)(Sub(f)
                                        report = CType(f.CrystalReportViewer1.ReportSource, ReportDocument)
@@ -271,8 +292,7 @@ Public Class SalesBillTests
                                        f.ExportToPDFToolStripMenuItem.PerformClick()
                                    End Sub)
         Run(Sub() DoInvoicePrint("1"))
-        Assert.Equal(Exported(report), IO.File.ReadAllText(pdf))
-        Assert.Contains("Delhi Stores", IO.File.ReadAllText(pdf))
+        AssertReadsAsTheBill(PdfLines(pdf))
         Assert.True(IO.Directory.Exists(gPDFPath.Replace("\", "/") & "Acme"))
         Assert.Equal("This feature will be available in an update.", Messages(0))
     End Sub
@@ -283,8 +303,7 @@ Public Class SalesBillTests
         OpenNewOrganisation()
         Dim folder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, Customer_Name, Total_Invoice_Value, Taxable_Value, Total_IGST, Total_CGST, Total_SGST, Total_Cess) VALUES (1, '2017-07-05', 'Delhi Stores', 118, 100, 18, 0, 0, 0)")
-        LoadInvoice()
+        SaveBill()
         OnDialog(Of DialogReport)(Sub(f)
                                        OnPrintDialog("PDF")
                                        OnDialog(Of DialogReport)(Sub(g) g.OK_Button.PerformClick())
@@ -298,8 +317,6 @@ Public Class SalesBillTests
             printed = IO.Directory.GetFiles(folder).Except(before).FirstOrDefault()
         End While
         Threading.Thread.Sleep(500)
-        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", """" & printed & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
-        Assert.Contains("Delhi Stores", text)
-        Assert.Contains("INV/1", text)
+        AssertReadsAsTheBill(PdfLines(printed))
     End Sub
 End Class
