@@ -65,7 +65,7 @@ Public Class DialogExport
     End Sub
 
     ''' <summary>A value quoted when it holds a comma, a quote or a line break.</summary>
-    Private Shared Function CsvField(ByVal Value As String) As String
+    Friend Shared Function CsvField(ByVal Value As String) As String
         If Value.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return Value
         Return """" & Value.Replace("""", """""") & """"
     End Function

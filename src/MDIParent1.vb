@@ -81,7 +81,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub PrepareGSTRToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrepareGSTRToolStripMenuItem.Click
-        DialogGSTR.ShowDialog()
+        If DialogGSTR.ShowDialog() = DialogResult.OK Then DialogGSTR.ExportGSTR()
     End Sub
 
     Private Sub CalculatorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CalculatorToolStripMenuItem.Click

@@ -79,20 +79,38 @@ Public Class GstTests
     End Sub
 
     <Fact>
-    Public Sub PrepareGstr_OpensWithItsTabsAndB2bColumns_AndClosesWithItsResults()
+    Public Sub PrepareGstr_FillsTheTabsFromTheBillsOfThePeriodAndExportsThem()
         OpenNewOrganisation()
-        Dim shown As DialogGSTR = Nothing
+        ' A bill to a registered customer on the first day, one to an unregistered customer on the last, and one the day after.
+        ExecuteSQL("INSERT INTO Invoice (Invoice_Number, Invoice_Date, GSTIN_of_Billing_Address, Delivery_State, Total_Invoice_Value, Is_ReverseCharge, Invoice_Type, e_Commerce_GSTIN) VALUES " &
+                   "(1, '2017-07-05', '07AAAPL1234C1Z5', 'Delhi-07', 233, 'No', 'REGULAR GST RETURN [01]', ''), (2, '2017-07-31', '', 'Maharashtra-27', 153.6, 'No', 'REGULAR GST RETURN [01]', ''), " &
+                   "(3, '2017-08-01', '', 'Maharashtra-27', 118, 'No', 'REGULAR GST RETURN [01]', '')")
+        ExecuteSQL("INSERT INTO Invoice_items (Invoice_ID, Item_ID, GST_Rate, Taxable_Value, Cess) VALUES (1, 1, 18, 100, 0), (1, 2, 12, 50, 0), (1, 3, 18, 50, 0), (2, 1, 18, 100, 12), (2, 2, 18, 20, 0), (3, 1, 18, 100, 0)")
+        LoadInvoice()
         OnDialog(Of DialogGSTR)(Sub(f)
-                                     shown = f
-                                     Assert.Equal({"b2b", "b2cl", "b2cs"}, f.TabControl1.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
-                                     Assert.Equal(11, f.DGVb2b.Columns.Count)
-                                     Assert.Equal("GSTIN/UIN of Recipient", f.DGVb2b.Columns(0).HeaderText)
+                                     f.DateTimePickerInvoiceDate.Value = #7/5/2017#
+                                     f.DateTimePicker1.Value = #7/31/2017#
                                      f.OK_Button.PerformClick()
                                  End Sub)
+        OnMessage()
         Run(Sub() Forms.MDIParent1.PrepareGSTRToolStripMenuItem.PerformClick())
-        Assert.Equal(DialogResult.OK, shown.DialogResult)
-        OnDialog(Of DialogGSTR)(Sub(f) f.Cancel_Button.PerformClick())
-        Run(Sub() Assert.Equal(DialogResult.Cancel, New DialogGSTR().ShowDialog()))
+
+        Dim folder As String = gExportPath & "Acme\"
+        Assert.Equal("Files b2b.csv, b2cl.csv and b2cs.csv created at " & folder, Messages(0))
+        Assert.Equal({"GSTIN/UIN of Recipient,Invoice Number,Invoice date,Invoice Value,Place Of Supply,Reverse Charge,Invoice Type,E-Commerce GSTIN,Rate,Taxable Value,Cess Amount",
+                      "07AAAPL1234C1Z5,1,05-Jul-17,233,Delhi-07,No,REGULAR GST RETURN [01],,18,150,0",
+                      "07AAAPL1234C1Z5,1,05-Jul-17,233,Delhi-07,No,REGULAR GST RETURN [01],,12,50,0"}, IO.File.ReadAllLines(folder.Replace("\", "/") & "b2b.csv"))
+        Assert.Equal({"Invoice Number,Invoice date,Invoice Value,Place Of Supply,Rate,Taxable Value,Cess Amount,E-Commerce GSTIN"}, IO.File.ReadAllLines(folder.Replace("\", "/") & "b2cl.csv"))
+        Assert.Equal({"Type,Place Of Supply,Rate,Taxable Value,Cess Amount,E-Commerce GSTIN", "OE,Maharashtra-27,18,120,12,"}, IO.File.ReadAllLines(folder.Replace("\", "/") & "b2cs.csv"))
+
+        ' Opened again, the dialog keeps its columns once.
+        Dim columns As Integer = 0
+        OnDialog(Of DialogGSTR)(Sub(f)
+                                     columns = f.DGVb2b.Columns.Count
+                                     f.Cancel_Button.PerformClick()
+                                 End Sub)
+        Run(Sub() Forms.MDIParent1.PrepareGSTRToolStripMenuItem.PerformClick())
+        Assert.Equal(11, columns)
     End Sub
 
     <Theory>
