@@ -51,21 +51,26 @@ Public Class DialogExport
             Case "PurchaseInvoice" : ExportTable = DataTable_Purchase_Invoice
         End Select
         Dim File As String = gExportPath & gOrganisationName & "\" & WhichList & ".csv"
-        If Not IO.Directory.Exists(IO.Path.GetDirectoryName(File)) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(File))
-        Using objWriter As New IO.StreamWriter(File)
-            objWriter.WriteLine(String.Join(",", ExportTable.Columns.Cast(Of DataColumn).Select(Function(c) CsvField(c.ColumnName))))
-            For Each row As DataRow In ExportTable.Rows
-                If row.RowState = DataRowState.Deleted Then Continue For
-                objWriter.WriteLine(String.Join(",", row.ItemArray.Select(Function(v) CsvField(v.ToString))))
-            Next
-        End Using
+        WriteCsv(File, ExportTable.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName),
+                 ExportTable.Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted).Select(Function(r) r.ItemArray.AsEnumerable))
         MsgBox("File created at " & File, MsgBoxStyle.Information, gProductName)
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
+    ''' <summary>Writes a CSV file, making its folder if need be: the header row, then one line a row.</summary>
+    Friend Shared Sub WriteCsv(ByVal File As String, ByVal Header As IEnumerable(Of String), ByVal Rows As IEnumerable(Of IEnumerable(Of Object)))
+        If Not IO.Directory.Exists(IO.Path.GetDirectoryName(File)) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(File))
+        Using objWriter As New IO.StreamWriter(File)
+            objWriter.WriteLine(String.Join(",", Header.Select(AddressOf CsvField)))
+            For Each Row As IEnumerable(Of Object) In Rows
+                objWriter.WriteLine(String.Join(",", Row.Select(Function(v) CsvField(If(v, "").ToString))))
+            Next
+        End Using
+    End Sub
+
     ''' <summary>A value quoted when it holds a comma, a quote or a line break.</summary>
-    Friend Shared Function CsvField(ByVal Value As String) As String
+    Private Shared Function CsvField(ByVal Value As String) As String
         If Value.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return Value
         Return """" & Value.Replace("""", """""") & """"
     End Function

@@ -51,7 +51,6 @@ Public Class DialogGSTR
     ''' b2cl; the others are summed into b2cs by place of supply and rate.
     ''' </summary>
     Sub FillGSTR()
-        If DGVb2b.Columns.Count = 0 Then Exit Sub
         DGVb2b.Rows.Clear()
         DGVb2cl.Rows.Clear()
         DGVb2cs.Rows.Clear()
@@ -64,8 +63,8 @@ Public Class DialogGSTR
             Dim BillDate As String = Format(Bill("Invoice_Date"), "dd-MMM-yy")
             Dim Lines() As DataRow = DataTable_Invoice_items.Select("Invoice_ID = " & Bill("Invoice_Number"))
 
-            For Each Rate As Double In Lines.Select(Function(r) ToNumber(r("GST_Rate").ToString)).Distinct
-                Dim AtRate As DataRow() = Lines.Where(Function(r) ToNumber(r("GST_Rate").ToString) = Rate).ToArray
+            For Each AtRate As IGrouping(Of Double, DataRow) In Lines.GroupBy(Function(r) ToNumber(r("GST_Rate").ToString))
+                Dim Rate As Double = AtRate.Key
                 Dim TaxableValue As Double = AtRate.Sum(Function(r) ToNumber(r("Taxable_Value").ToString))
                 Dim Cess As Double = AtRate.Sum(Function(r) ToNumber(r("Cess").ToString))
 
@@ -95,14 +94,8 @@ Public Class DialogGSTR
         Dim Folder As String = gExportPath & gOrganisationName & "\"
         For Each Grid As DataGridView In {DGVb2b, DGVb2cl, DGVb2cs}
             ' Each file is named after the grid's tab.
-            Dim File As String = Folder & Grid.Parent.Text & ".csv"
-            If Not IO.Directory.Exists(IO.Path.GetDirectoryName(File)) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(File))
-            Using objWriter As New IO.StreamWriter(File)
-                objWriter.WriteLine(String.Join(",", Grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) DialogExport.CsvField(c.HeaderText))))
-                For Each Row As DataGridViewRow In Grid.Rows
-                    objWriter.WriteLine(String.Join(",", Row.Cells.Cast(Of DataGridViewCell).Select(Function(c) DialogExport.CsvField(If(c.Value, "").ToString))))
-                Next
-            End Using
+            DialogExport.WriteCsv(Folder & Grid.Parent.Text & ".csv", Grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText),
+                                  Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
         Next
         MsgBox("Files b2b.csv, b2cl.csv and b2cs.csv created at " & Folder, MsgBoxStyle.Information, gProductName)
     End Sub
