@@ -313,14 +313,15 @@ Partial Public Class FormNewInvoice
         TmpItemDatatablePrePopulate.Clear()
         TmpItemDatatablePrePopulate.Rows.Add()
 
-        ClearItems()
         LoadTotalValues()
 
 
         ' Suspending and resuming the binding makes controls bound through
-        ' ActiveDataSourceForItems pick up the reset row.
+        ' ActiveDataSourceForItems pick up the reset row. Resuming can move the item list back to its
+        ' first row and fill the entry from that item, so the entry is cleared after it.
         ActiveDataSourceForItems.SuspendBinding()
         ActiveDataSourceForItems.ResumeBinding()
+        ClearItems()
 
         tmpint = MsgBox("Do you wish to add another item to this Bill?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Add another Item?")
 
@@ -332,14 +333,19 @@ Partial Public Class FormNewInvoice
     End Sub
 
     Sub ClearItems()
+        ' Under Mono, the first SelectedIndex = -1 of a bound list can move it to its first row, which
+        ' fills the entry from that item; the fields are cleared after it and the index is reset again.
+        ComboBoxItems.SelectedIndex = -1
         ComboBoxItems.Text = ""
+        TextBoxItemCode.Text = ""
+        ComboBoxGS.SelectedIndex = -1
         TextBoxUnitPrice.Text = ""
         TextBoxQuantity.Text = ""
         TextBoxDiscount_pc.Text = ""
-        ComboBoxGSTRate.Text = ""
+        ComboBoxGSTRate.SelectedIndex = -1
         TextBoxCessRate.Text = ""
         TextBoxHSN.Text = ""
-        ComboBoxUOM.Text = ""
+        ComboBoxUOM.SelectedIndex = -1
         TextBoxTotalItemValue.Text = ""
         TextBoxDiscountValue.Text = ""
         TextBoxTotalTaxableValue.Text = ""

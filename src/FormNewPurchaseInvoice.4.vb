@@ -286,13 +286,14 @@ Partial Public Class FormNewPurchaseInvoice
         TmpItemDatatablePrePopulate.Clear()
         TmpItemDatatablePrePopulate.Rows.Add()
 
-        ClearItems()
         LoadTotalValues()
 
         ' Suspending and resuming binding makes the bound item controls read the data source again
-        ' after the table changed.
+        ' after the table changed. Resuming can move the item list back to its first row and fill the
+        ' entry from that item, so the entry is cleared after it.
         ActiveDataSourceForItems.SuspendBinding()
         ActiveDataSourceForItems.ResumeBinding()
+        ClearItems()
 
 
         ComboBoxItems.SelectedIndex = -1
@@ -312,15 +313,19 @@ Partial Public Class FormNewPurchaseInvoice
     ''' Clears only the item entry fields; supplier and invoice details stay for the next line.
     ''' </summary>
     Public Sub ClearItems()
-        ComboBoxGS.Text = ""
+        ' Under Mono, the first SelectedIndex = -1 of a bound list can move it to its first row, which
+        ' fills the entry from that item; the fields are cleared after it and the index is reset again.
+        ComboBoxItems.SelectedIndex = -1
+        ComboBoxItems.Text = ""
+        ComboBoxGS.SelectedIndex = -1
         TextBoxItemCode.Text = ""
         TextBoxUnitPrice.Text = ""
         TextBoxQuantity.Text = ""
         TextBoxDiscount_pc.Text = ""
-        ComboBoxGSTRate.Text = ""
+        ComboBoxGSTRate.SelectedIndex = -1
         TextBoxCessRate.Text = ""
         TextBoxHSN.Text = ""
-        ComboBoxUOM.Text = ""
+        ComboBoxUOM.SelectedIndex = -1
         TextBoxTotalItemValue.Text = ""
         TextBoxDiscountValue.Text = ""
         TextBoxTotalTaxableValue.Text = ""

@@ -41,12 +41,15 @@ Public Class SalesBillTests
         Assert.StartsWith("Taxes Applicable: IGST", bill.LabelTaxesApplicable.Text)
 
         AddLine(bill, "Pen", "2")
-        AddLine(bill, "Notebook", "1", "12.00", "50")
+        AddLine(bill, "Register", "1", "12.00", "50")
+        ' Register comes after Pen in the catalogue; the entry is left empty, not refilled with Pen.
+        Assert.Equal("||||||", String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text}))
         ' The new item, used again, is found in the catalogue and updated there.
-        AddLine(bill, "Notebook", "1")
+        AddLine(bill, "Register", "1")
+        Assert.Equal("||||||", String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text}))
         Assert.Equal("Rs. 348.00", bill.LabelTotal.Text)
         Assert.Equal("Rupees Three Hundred Forty Eight Only", bill.LabelinWords.Text.Trim)
-        Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Notebook' AND Unit_Price = 50 AND GST_Rate = 12"))
+        Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Register' AND Unit_Price = 50 AND GST_Rate = 12"))
 
         Dim preview As String = Nothing
         OnMessage("Yes")
@@ -60,11 +63,11 @@ Public Class SalesBillTests
         Assert.Equal(48.0, Query("SELECT Total_IGST FROM Invoice WHERE Invoice_Number = 1"))
         Assert.Equal(0.0, Query("SELECT Total_CGST FROM Invoice WHERE Invoice_Number = 1"))
         Assert.Equal("Delhi Stores", Query("SELECT Customer_Name FROM Invoice WHERE Invoice_Number = 1"))
-        Assert.Equal("Pen,Notebook,Notebook", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
+        Assert.Equal("Pen,Register,Register", Query("SELECT group_concat(Item_Name) FROM (SELECT Item_Name FROM Invoice_items WHERE Invoice_ID = 1 ORDER BY Item_ID)"))
         Assert.Contains("INV/1", preview)
         Assert.Contains("Delhi Stores", preview)
         Assert.Contains("Rupees Three Hundred Forty Eight Only", preview)
-        Assert.Contains("Notebook", preview)
+        Assert.Contains("Register", preview)
     End Sub
     ''' <summary>The lines of the bill as its grid holds them.</summary>
     Private Shared Function Lines(ByVal bill As FormNewInvoice) As DataRow()
