@@ -24,6 +24,11 @@ Public Class PurchaseBillTests
         Run(Sub() bill.Button3.PerformClick())
     End Sub
 
+    ''' <summary>The item entry's name, code, Goods/Service, price, HSN, unit and rate, joined by "|".</summary>
+    Private Shared Function Entry(ByVal bill As FormNewPurchaseInvoice) As String
+        Return String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text})
+    End Function
+
     Private Shared Function Lines(ByVal bill As FormNewPurchaseInvoice) As DataRow()
         Return CType(bill.DataGridView1.DataSource, DataTable).Select("", "", DataViewRowState.CurrentRows)
     End Function
@@ -42,10 +47,10 @@ Public Class PurchaseBillTests
         AddLine(bill, "Pen", "2")
         AddLine(bill, "Stapler", "1", "50", "12.00")
         ' Stapler comes after Pen in the catalogue; the entry is left empty, not refilled with Pen.
-        Assert.Equal("||||||", String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text}))
+        Assert.Equal("||||||", Entry(bill))
         ' The new item, used again, is found in the catalogue and updated there.
         AddLine(bill, "Stapler", "1")
-        Assert.Equal("||||||", String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text}))
+        Assert.Equal("||||||", Entry(bill))
         Assert.Equal("Rs. 348.00", bill.LabelTotal.Text)
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Stapler' AND Unit_Price = 50 AND GST_Rate = 12"))
 

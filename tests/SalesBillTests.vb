@@ -43,10 +43,10 @@ Public Class SalesBillTests
         AddLine(bill, "Pen", "2")
         AddLine(bill, "Register", "1", "12.00", "50")
         ' Register comes after Pen in the catalogue; the entry is left empty, not refilled with Pen.
-        Assert.Equal("||||||", String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text}))
+        Assert.Equal("||||||", Entry(bill))
         ' The new item, used again, is found in the catalogue and updated there.
         AddLine(bill, "Register", "1")
-        Assert.Equal("||||||", String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text}))
+        Assert.Equal("||||||", Entry(bill))
         Assert.Equal("Rs. 348.00", bill.LabelTotal.Text)
         Assert.Equal("Rupees Three Hundred Forty Eight Only", bill.LabelinWords.Text.Trim)
         Assert.Equal(1L, Query("SELECT COUNT(*) FROM Items WHERE Item_Name = 'Register' AND Unit_Price = 50 AND GST_Rate = 12"))
@@ -69,6 +69,11 @@ Public Class SalesBillTests
         Assert.Contains("Rupees Three Hundred Forty Eight Only", preview)
         Assert.Contains("Register", preview)
     End Sub
+    ''' <summary>The item entry's name, code, Goods/Service, price, HSN, unit and rate, joined by "|".</summary>
+    Private Shared Function Entry(ByVal bill As FormNewInvoice) As String
+        Return String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text})
+    End Function
+
     ''' <summary>The lines of the bill as its grid holds them.</summary>
     Private Shared Function Lines(ByVal bill As FormNewInvoice) As DataRow()
         Return CType(bill.DataGridView1.DataSource, DataTable).Select("", "", DataViewRowState.CurrentRows)
