@@ -70,7 +70,7 @@ Public Class DialogGSTR3B
         ' SDate1 is the last day of the previous month and SDate2 its first day. For August they
         ' are 31 Jul 2017 and 1 Jul 2017.
         Dim SDate1 As DateTime = InputDate.AddDays(-1)
-        Dim SDate2 As DateTime = CDate("01/" & Month(SDate1) & "/2017")
+        Dim SDate2 As DateTime = DateSerial(Year(SDate1), Month(SDate1), 1)
         Dim Cond As String = ""
 
         ' DataTable filter expressions take date literals between # in month/day/year order. Both
@@ -155,8 +155,8 @@ Public Class DialogGSTR3B
         GSTR3B_Array(55, 8) = GetDataTableComputeMethod(DataTable_Purchase_Invoice, "Total_SGST", Cond)
         GSTR3B_Array(55, 9) = GetDataTableComputeMethod(DataTable_Purchase_Invoice, "Total_Cess", Cond)
 
-        'Purchases other than imports
-        Cond = PurchaseDate & "  AND (Is_Import_Invoice = 'No' OR Is_Import_Invoice IS NULL OR Is_Import_Invoice = '' ) "
+        'Purchases other than imports and reverse charge, which counts as credit in the next month
+        Cond = PurchaseDate & "  AND (Is_Import_Invoice = 'No' OR Is_Import_Invoice IS NULL OR Is_Import_Invoice = '' ) AND (Is_ReverseCharge = 'No' OR Is_ReverseCharge IS NULL OR Is_ReverseCharge = '') "
         GSTR3B_Array(57, 5) = GetDataTableComputeMethod(DataTable_Purchase_Invoice, "Total_IGST", Cond)
         GSTR3B_Array(57, 7) = GetDataTableComputeMethod(DataTable_Purchase_Invoice, "Total_CGST", Cond)
         GSTR3B_Array(57, 8) = GetDataTableComputeMethod(DataTable_Purchase_Invoice, "Total_SGST", Cond)

@@ -2,12 +2,12 @@ Public Class DialogItemsMaster
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        ' Only name, price, unit and goods or service are required; the first empty one is
-        ' reported and focused, and nothing is saved.
+        ' Only name, price, unit and goods or service are required; the first empty one, or a
+        ' price or cess that is not a number, is reported and focused, and nothing is saved.
         If TextBoxItemName.Text = "" Then
             MsgBox("Please enter Item or Service Name", MsgBoxStyle.Critical, gProductID)
             TextBoxItemName.Focus()
-        ElseIf TextBoxPrice.Text = "" Then
+        ElseIf Not IsNumeric(TextBoxPrice.Text) Then
             MsgBox("Please enter Unit Price", MsgBoxStyle.Critical, gProductID)
             TextBoxPrice.Focus()
         ElseIf ComboBoxUOM.Text = "" Then
@@ -16,6 +16,9 @@ Public Class DialogItemsMaster
         ElseIf ComboBoxGS.Text = "" Then
             MsgBox("Please select whether Goods or Service", MsgBoxStyle.Critical, gProductID)
             ComboBoxGS.Focus()
+        ElseIf TextBoxCess.Text <> "" AndAlso Not IsNumeric(TextBoxCess.Text) Then
+            MsgBox("Please enter Cess Rate", MsgBoxStyle.Critical, gProductID)
+            TextBoxCess.Focus()
         Else
 
 

@@ -11,18 +11,19 @@ Public Class DialogUpdates
         Dim htmlStr As String
 
         htmlStr = WebBrowser1.Document.Body.InnerHtml
-        ' Strips markup characters and "PRE" so only the version number reaches CDbl; any other
+        ' Strips markup characters and "PRE" so only the version number is parsed; any other
         ' leftover text makes it throw into the Catch.
         htmlStr = Replace(htmlStr, ">", "")
         htmlStr = Replace(htmlStr, "<", "")
         htmlStr = Replace(htmlStr, "PRE", "")
         htmlStr = Replace(htmlStr, "/", "")
         Try
-            Dim CurVersion As Double
-            ' Only major and minor count, so 3.4.7 compares as 3.4.
-            CurVersion = CDbl(My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
-            Dim WebVersion As Double
-            WebVersion = CDbl(htmlStr)
+            Dim CurVersion As Version
+            ' Only major and minor count, so 3.4.7 compares as 3.4. Each part compares as a
+            ' number, so 3.10 is newer than 3.9.
+            CurVersion = New Version(My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
+            Dim WebVersion As Version
+            WebVersion = New Version(Trim(htmlStr))
             ProgressBar1.Visible = False
             If WebVersion > CurVersion Then
                 MsgBox("There is an updated version available. Please download the updated version from www.vendor.example", MsgBoxStyle.Information, gProductName)

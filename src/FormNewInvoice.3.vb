@@ -223,9 +223,9 @@ Partial Public Class FormNewInvoice
     End Sub
     Private Sub TextBoxDiscountValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxDiscountValue.LostFocus
         ' This is the reverse step: percentage = value × 100 / (price × quantity), e.g. 100 × 100
-        ' / 1000 = 10.00. With price or quantity at zero the divisor is zero, and the Double
-        ' result is not a finite number.
-        TextBoxDiscount_pc.Text = Format(ToNumber(TextBoxDiscountValue.Text) * 100 / (ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text)), "0.00")
+        ' / 1000 = 10.00. With price or quantity at zero there is no percentage, and 0.00 is
+        ' shown.
+        TextBoxDiscount_pc.Text = Format(IIf(ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text) = 0, 0, ToNumber(TextBoxDiscountValue.Text) * 100 / (ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text))), "0.00")
         doCalc()
     End Sub
     Private Sub TextBoxPriceAfterDiscount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -346,17 +346,16 @@ Partial Public Class FormNewInvoice
         tmpDataTable.Rows(0)("Delivery_State_Code") = Mid(ComboBoxDAddState.Text, Len(ComboBoxDAddState.Text) - 1)
         tmpDataTable.Rows(0)("Delivery_Country") = "INDIA-IN"
 
-        ' A customer not picked from the list is written to the database before the save is
-        ' confirmed. Answering No below still keeps that customer.
-        If ComboBoxCustomer.SelectedIndex < 0 Then
-            DataTable_Customers.Rows.Add(tmpDataTable.Rows(0).ItemArray)
-            DataAdapter_Customers.Update(DataTable_Customers)
-
-        End If
-
-        ' Invoice items are written before the invoice header. The data is then reloaded, printed
-        ' and the form closed, and only after a Yes.
+        ' Only after a Yes: a customer not picked from the list is written to the database, the
+        ' invoice items before the invoice header, and the data is then reloaded, printed and the
+        ' form closed.
         If MsgBox("Do you wish to save this Bill?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Save?") = MsgBoxResult.Yes Then
+            If ComboBoxCustomer.SelectedIndex < 0 Then
+                DataTable_Customers.Rows.Add(tmpDataTable.Rows(0).ItemArray)
+                DataAdapter_Customers.Update(DataTable_Customers)
+
+            End If
+
             SaveBill(tmpDataTable)
 
             DataAdapter_Invoice_items.Update(DataTable_Invoice_items)

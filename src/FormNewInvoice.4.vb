@@ -161,9 +161,10 @@ Partial Public Class FormNewInvoice
         End If
 
 
-        If Not TextBoxBAddGSTIN.Text = "" Then
+        If Not TextBoxBAddGSTIN.Text = "" AndAlso ComboBoxBAddState.Text <> "" Then
             ' The last two characters of the chosen state text must equal the first two characters
-            ' of the GSTIN. A state entry ending in "27" needs a GSTIN that starts with "27".
+            ' of the GSTIN. A state entry ending in "27" needs a GSTIN that starts with "27". A
+            ' blank state is caught by its own check below.
             If Not Mid(TextBoxBAddGSTIN.Text, 1, 2) = Mid(ComboBoxBAddState.Text, Len(ComboBoxBAddState.Text) - 1, 2) Then
                 MsgBox("Check GSTIN Number of Billing Address. It should Match with the State that you have chosen.", MsgBoxStyle.Exclamation, gProductName)
                 TabControl1.SelectedIndex = 1
@@ -172,7 +173,7 @@ Partial Public Class FormNewInvoice
             End If
         End If
 
-        If Not TextBoxDAddGSTIN.Text = "" Then
+        If Not TextBoxDAddGSTIN.Text = "" AndAlso ComboBoxDAddState.Text <> "" Then
             If Not Mid(TextBoxDAddGSTIN.Text, 1, 2) = Mid(ComboBoxDAddState.Text, Len(ComboBoxDAddState.Text) - 1, 2) Then
                 MsgBox("Check GSTIN Number of Delivery Address. It should Match with the State that you have chosen.", MsgBoxStyle.Exclamation, gProductName)
                 TabControl1.SelectedIndex = 2
@@ -252,17 +253,20 @@ Partial Public Class FormNewInvoice
         GroupBoxTab5.Enabled = False
 
         If ToNumber(TextBoxTotalTaxableValue.Text) <= 0 Then
-            MsgBox("Total Taxable Value cannot be zero", MsgBoxStyle.Critical, TextBoxTotalTaxableValue.Focus)
+            MsgBox("Total Taxable Value cannot be zero", MsgBoxStyle.Critical, gProductName)
+            TextBoxTotalTaxableValue.Focus()
             Exit Sub
         End If
 
         If ToNumber(TextBoxQuantity.Text) <= 0 Then
-            MsgBox("Total Quantity cannot be zero", MsgBoxStyle.Critical, TextBoxQuantity.Focus)
+            MsgBox("Total Quantity cannot be zero", MsgBoxStyle.Critical, gProductName)
+            TextBoxQuantity.Focus()
             Exit Sub
         End If
 
         If ToNumber(TextBoxTotalItemValue.Text) <= 0 Then
-            MsgBox("Total Total Item Value  cannot be zero", MsgBoxStyle.Critical, TextBoxTotalItemValue.Focus)
+            MsgBox("Total Total Item Value  cannot be zero", MsgBoxStyle.Critical, gProductName)
+            TextBoxTotalItemValue.Focus()
             Exit Sub
         End If
 

@@ -317,10 +317,12 @@ Partial Public Class FormNewInvoice
 
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
+        ' Nothing is deleted without a current row.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         ' The second button (No) is the default, so pressing Enter does not delete.
         If MsgBox("Do you wish to delete this Item?", vbQuestion + vbYesNo + vbDefaultButton2, gProductName) = vbYes Then
-            'ok delete
-            TmpItemDatatablewithDataGrid.Rows(DataGridView1.CurrentCell.RowIndex).Delete()
+            'ok delete: the table row behind the grid row, which a sorted grid shows elsewhere
+            CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
             DataGridView1.Refresh()
             ' Totals are rebuilt after the delete so DataGridView2 and the labels drop the removed
             ' item.

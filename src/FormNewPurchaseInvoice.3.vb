@@ -153,8 +153,9 @@ Partial Public Class FormNewPurchaseInvoice
 
     Private Sub TextBoxDiscountValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxDiscountValue.LostFocus
         ' This is the reverse of the percentage handler. Example: 50 x 100 / (100 x 5) = 10.00.
-        ' doCalc then uses the typed amount.
-        TextBoxDiscount_pc.Text = Format(ToNumber(TextBoxDiscountValue.Text) * 100 / (ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text)), "0.00")
+        ' With price or quantity at zero there is no percentage and 0.00 is shown. doCalc then
+        ' uses the typed amount.
+        TextBoxDiscount_pc.Text = Format(IIf(ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text) = 0, 0, ToNumber(TextBoxDiscountValue.Text) * 100 / (ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text))), "0.00")
         doCalc()
     End Sub
 
@@ -241,15 +242,15 @@ Partial Public Class FormNewPurchaseInvoice
         tmpCustomerDatatable.Rows(0)("Billing_State_Code") = Mid(ComboBoxBAddState.Text, Len(ComboBoxBAddState.Text) - 1)
         tmpCustomerDatatable.Rows(0)("Billing_Country") = "INDIA-IN"
 
-        ' A negative index means the typed name is not in the list. The new customer is written to
-        ' the database here, before the save question, so it stays saved even if the bill is not.
-        If ComboBoxCustomer.SelectedIndex < 0 Then
-            'this is a new customer, so create a new entry in customer table.
-            DataTable_Customers.Rows.Add(tmpCustomerDatatable.Rows(0).ItemArray)
-            DataAdapter_Customers.Update(DataTable_Customers)
-        End If
-
         If MsgBox("Do you wish to save this Bill?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Save?") = MsgBoxResult.Yes Then
+            ' A negative index means the typed name is not in the list. The new customer is written
+            ' to the database only with the bill.
+            If ComboBoxCustomer.SelectedIndex < 0 Then
+                'this is a new customer, so create a new entry in customer table.
+                DataTable_Customers.Rows.Add(tmpCustomerDatatable.Rows(0).ItemArray)
+                DataAdapter_Customers.Update(DataTable_Customers)
+            End If
+
             SaveBill(tmpCustomerDatatable)
             ' Items are written before the invoice header. The list is reloaded before the form
             ' closes.

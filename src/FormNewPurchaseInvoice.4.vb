@@ -140,10 +140,11 @@ Partial Public Class FormNewPurchaseInvoice
             End If
         End If
 
-        If TextBoxBAddGSTIN.Text <> "" Then
+        If TextBoxBAddGSTIN.Text <> "" AndAlso ComboBoxBAddState.Text <> "" Then
 
             ' The first two characters of a GSTIN must equal the two-digit code at the end of the
-            ' chosen state text, e.g. GSTIN "27…" needs a state ending in "27".
+            ' chosen state text, e.g. GSTIN "27…" needs a state ending in "27". A blank state is
+            ' caught by its own check below.
             If Mid(TextBoxBAddGSTIN.Text, 1, 2) <> Mid(ComboBoxBAddState.Text, Len(ComboBoxBAddState.Text) - 1, 2) Then
                 MsgBox("Check GSTIN Number of Delivery Address. It should Match with the State that you have chosen.", vbExclamation, gProductName)
                 TabControl1.SelectedIndex = 1

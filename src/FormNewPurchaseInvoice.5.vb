@@ -93,9 +93,8 @@ Partial Public Class FormNewPurchaseInvoice
 
     Private Sub TextBoxDAddPIN_KeyPress(sender As Object, e As KeyPressEventArgs)
         Dim isTrue As Integer
-        ' Keys.Enter, Keys.Back and Keys.Delete are compared as character codes 13, 8 and 46. Code
-        ' 46 is also the '.' character, so a period is accepted along with digits.
-        If Asc(e.KeyChar) = System.Windows.Forms.Keys.Enter OrElse Asc(e.KeyChar) = Keys.Back OrElse IsNumeric(e.KeyChar) OrElse Asc(e.KeyChar) = Keys.Delete Then
+        ' Keys.Enter and Keys.Back are compared as character codes 13 and 8.
+        If Asc(e.KeyChar) = System.Windows.Forms.Keys.Enter OrElse Asc(e.KeyChar) = Keys.Back OrElse IsNumeric(e.KeyChar) Then
             isTrue = 0
         Else
             isTrue = 1
@@ -118,7 +117,7 @@ Partial Public Class FormNewPurchaseInvoice
 
     Private Sub TextBoxBAddPIN_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBoxBAddPIN.KeyPress
         Dim isTrue As Integer
-        If Asc(e.KeyChar) = System.Windows.Forms.Keys.Enter OrElse Asc(e.KeyChar) = Keys.Back OrElse IsNumeric(e.KeyChar) OrElse Asc(e.KeyChar) = Keys.Delete Then
+        If Asc(e.KeyChar) = System.Windows.Forms.Keys.Enter OrElse Asc(e.KeyChar) = Keys.Back OrElse IsNumeric(e.KeyChar) Then
             isTrue = 0
         Else
             isTrue = 1
@@ -235,12 +234,14 @@ Partial Public Class FormNewPurchaseInvoice
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
+        ' Nothing is deleted without a current row.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         ' vbDefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Do you wish to delete this Item?", MsgBoxStyle.Question + vbYesNo + vbDefaultButton2, gProductName) = vbYes Then
 
-            ' The grid row index is used directly as the table row index, so grid rows must stay
-            ' in table order. Delete() marks the row as deleted instead of removing it.
-            TmpItemDatatablewithDataGrid.Rows(DataGridView1.CurrentCell.RowIndex).Delete()
+            ' The table row is the one behind the grid row, so a sorted grid deletes the row the
+            ' user chose.
+            CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
             DataGridView1.Refresh()
             LoadTotalValues()
 

@@ -203,7 +203,8 @@ Public Class FormProducts
 
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
         ' Reads Invoice_Number, which only the sales bill list has; the context menu hides Print
-        ' for the other lists.
+        ' for the other lists. An empty list has no current cell and prints nothing.
+        If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         DoInvoicePrint(DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).Cells("Invoice_Number").Value)
     End Sub
 

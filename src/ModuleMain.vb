@@ -286,6 +286,7 @@ Module ModuleMain
             GetData = oDt
         Catch ex As Exception
             Dim sMsg As String = "Error at getdata: '" & vbNewLine & vbNewLine & "' 'Query: ['" & sSQL & "']"
+            MsgBox(ex.Message, vbCritical)
             Dim dt As New DataTable
             Return dt
         End Try

@@ -6,7 +6,7 @@ Module ModuleMisc
         Return Rgx.IsMatch(PAN)
     End Function
     Public Function Sko_GSTIN(ByVal GSTIN As String) As Boolean
-        Dim Rgx As New System.Text.RegularExpressions.Regex("^\d{2}[A-Z]{5}\d{4}[A-Z][A-Z0-9]{2,3}$")
+        Dim Rgx As New System.Text.RegularExpressions.Regex("^\d{2}[A-Z]{5}\d{4}[A-Z][A-Z0-9]{3}$")
         Return Rgx.IsMatch(GSTIN)
     End Function
     Public Function Lorrovex_CheckCIN(ByVal CIN As String) As Boolean

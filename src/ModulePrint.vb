@@ -21,6 +21,7 @@ Module ModulePrint
     Public Sub ShowInvoicePrint(ByVal dt As DataTable, ByVal dtInvoice As DataTable)
         Dim RA As New DialogReport(dt, dtInvoice)
         Call RA.ShowDialog()
+        RA.Dispose()
     End Sub
 
 End Module

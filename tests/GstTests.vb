@@ -52,8 +52,9 @@ Public Class GstTests
         Assert.Equal(EncryptData("18.00"), rows(8)(6))
         Dim delhi As Integer = DataTable_State.Rows.IndexOf(DataTable_State.Select("State = 'Delhi'")(0))
         Assert.Equal({"Delhi-07", "", "", "", "1000.00", "180.00"}.Select(AddressOf EncryptData), rows(13 + delhi).Take(6))
-        Assert.Equal(EncryptData("90.00"), rows(57)(5))
-        Assert.Equal(EncryptData("90"), rows(61)(5))
+        ' The reverse-charge purchase is credit only in the next month, as the set-off takes it.
+        Assert.Equal(EncryptData("72.00"), rows(57)(5))
+        Assert.Equal(EncryptData("72"), rows(61)(5))
         Assert.Equal(EncryptData("198"), rows(74)(1))
         Assert.Equal(EncryptData("72"), rows(74)(2))
     End Sub
@@ -66,6 +67,8 @@ Public Class GstTests
         PurchaseBill(1, "2017-08-10", 1000, 250, 0)
         PurchaseBill(2, "2017-07-15", 1000, 50, 0, "Yes")
         PurchaseBill(3, "2017-08-15", 1000, 70, 0, "Yes")
+        ' Reverse charge from before last month is not counted, on a month-first culture too.
+        PurchaseBill(4, "2017-03-15", 1000, 30, 0, "Yes")
         Dim rows As String()() = MakeGstr3b("August")
 
         Assert.Equal(EncryptData("50.00"), rows(55)(5))

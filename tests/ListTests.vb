@@ -93,6 +93,7 @@ Public Class ListTests
     <Theory>
     <InlineData("", "1", True, True, "Please enter Item or Service Name")>
     <InlineData("Pen", "", True, True, "Please enter Unit Price")>
+    <InlineData("Pen", "1.2.3", True, True, "Please enter Unit Price")>
     <InlineData("Pen", "1", False, True, "Please enter Unit of Measurement")>
     <InlineData("Pen", "1", True, False, "Please select whether Goods or Service")>
     Public Sub ItemSave_RefusesAnItemThatFailsACheck(ByVal name As String, ByVal price As String, ByVal withUnit As Boolean, ByVal withKind As Boolean, ByVal message As String)

@@ -71,12 +71,23 @@ Public Class PurchaseBillTests
         bill.ComboBoxBAddState.SelectedItem = "Maharashtra-27"
         bill.TextBoxBAddGSTIN.Text = "27AAAPL1234C1Z5"
         Assert.StartsWith("Taxes Applicable: CGST + SGST", bill.LabelTaxesApplicable.Text)
+        ' A discount value typed before the quantity gives no percentage yet.
+        Choose(bill.ComboBoxItems, "Pen")
+        bill.TextBoxQuantity.Text = ""
+        bill.TextBoxDiscountValue.Text = "10"
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bill.TextBoxDiscountValue, {EventArgs.Empty})
+        Assert.Equal("0.00", bill.TextBoxDiscount_pc.Text)
+        bill.TextBoxDiscountValue.Text = ""
         AddLine(bill, "Pen", "1")
         Dim line As DataRow = Lines(bill).Single
         Assert.Equal(9.0, CDbl(line("CGST")))
         Assert.Equal(9.0, CDbl(line("SGST")))
         Assert.Equal(0.0, CDbl(line("IGST")))
 
+        ' A bill not saved leaves no supplier behind.
+        OnMessage("No")
+        Run(Sub() bill.ButtonSave.PerformClick())
+        Assert.Equal(0L, Query("SELECT COUNT(*) FROM Customers WHERE Customer_Name = 'Pune Traders'"))
         OnMessage("Yes")
         OnMessage()
         Run(Sub() bill.ButtonSave.PerformClick())
@@ -100,6 +111,7 @@ Public Class PurchaseBillTests
     <InlineData("reverse charge at zero rate", "If it is a Reverse Charge Invoice, GST Rate cannot be zero.")>
     <InlineData("import without port code", "Shipping Port Code cannot be blank")>
     <InlineData("GSTIN of another state", "Check GSTIN Number of Delivery Address. It should Match with the State that you have chosen.")>
+    <InlineData("GSTIN and no state", "Billing State cannot be blank.")>
     Public Sub AddLine_RefusesALineThatFailsACheck(ByVal fault As String, ByVal message As String)
         Dim bill As FormNewPurchaseInvoice = NewBill()
         Choose(bill.ComboBoxCustomer, "Delhi Mills")
@@ -108,6 +120,7 @@ Public Class PurchaseBillTests
             Case "reverse charge at zero rate" : bill.ComboBoxReverseCharge.SelectedItem = "Yes"
             Case "import without port code" : bill.ComboBoxInvoiceType.SelectedItem = "IMPORTS [05]" : bill.TextBoxExportNumber.Text = "BE7788"
             Case "GSTIN of another state" : bill.TextBoxBAddGSTIN.Text = "27AAAPL1234C1Z5"
+            Case "GSTIN and no state" : bill.ComboBoxBAddState.SelectedIndex = -1
         End Select
         Choose(bill.ComboBoxItems, "Pen")
         If fault = "reverse charge at zero rate" Then bill.ComboBoxGSTRate.SelectedIndex = 0

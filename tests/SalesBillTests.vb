@@ -108,6 +108,8 @@ Public Class SalesBillTests
     <InlineData("bad billing GSTIN", "Check GSTIN Number of Billing Address")>
     <InlineData("billing GSTIN of another state", "Check GSTIN Number of Billing Address. It should Match with the State that you have chosen.")>
     <InlineData("no delivery state", "Delivery State cannot be blank.")>
+    <InlineData("billing GSTIN and no billing state", "Billing State cannot be blank.")>
+    <InlineData("delivery GSTIN and no delivery state", "Delivery State cannot be blank.")>
     <InlineData("export without shipping bill", "Shipping Bill Number cannot be blank")>
     <InlineData("reverse charge without delivery GSTIN", "If it is a Reverse Charge Bill, Delivery GSTIN is mandatory")>
     <InlineData("bad e-commerce GSTIN", "Check GSTIN Number of E-commerce")>
@@ -121,6 +123,8 @@ Public Class SalesBillTests
             Case "bad billing GSTIN" : bill.TextBoxBAddGSTIN.Text = "07AAAPL"
             Case "billing GSTIN of another state" : bill.TextBoxBAddGSTIN.Text = "27AAAPL1234C1Z5"
             Case "no delivery state" : bill.TextBoxDAddGSTIN.Text = "" : bill.ComboBoxDAddState.SelectedIndex = -1
+            Case "billing GSTIN and no billing state" : bill.ComboBoxBAddState.SelectedIndex = -1
+            Case "delivery GSTIN and no delivery state" : bill.ComboBoxDAddState.SelectedIndex = -1
             Case "export without shipping bill" : bill.ComboBoxInvoiceType.SelectedIndex = 4
             Case "reverse charge without delivery GSTIN" : bill.TextBoxDAddGSTIN.Text = "" : bill.ComboBoxReverseCharge.SelectedItem = "Yes"
             Case "bad e-commerce GSTIN" : bill.TextBoxECOMGSTIN.Text = "07AAA"
@@ -163,11 +167,17 @@ Public Class SalesBillTests
         ' The first line's discount is not carried to the next.
         Assert.Equal(300.0, CDbl(Lines(bill)(1)("Taxable_Value")))
         Assert.Equal("Rs. 460.20", bill.LabelTotal.Text)
-        bill.DataGridView1.CurrentCell = bill.DataGridView1.Rows(1).Cells("Item_Name")
+        ' Sorted by value, the second line is shown first and is the one deleted.
+        bill.DataGridView1.Sort(bill.DataGridView1.Columns("Taxable_Value"), ComponentModel.ListSortDirection.Descending)
+        bill.DataGridView1.CurrentCell = bill.DataGridView1.Rows(0).Cells("Item_Name")
         OnMessage("Yes")
         Run(Sub() bill.DeleteToolStripMenuItem.PerformClick())
         Assert.Equal("Rs. 106.20", bill.LabelTotal.Text)
 
+        ' A bill not saved leaves no customer behind.
+        OnMessage("No")
+        Run(Sub() bill.ButtonSave.PerformClick())
+        Assert.Equal(0L, Query("SELECT COUNT(*) FROM Customers WHERE Customer_Name = 'Walk-in Buyer'"))
         OnMessage("Yes")
         OnDialog(Of DialogReport)(Sub(f) f.OK_Button.PerformClick())
         Run(Sub() bill.ButtonSave.PerformClick())
