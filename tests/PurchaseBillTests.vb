@@ -24,15 +24,6 @@ Public Class PurchaseBillTests
         Run(Sub() bill.Button3.PerformClick())
     End Sub
 
-    ''' <summary>The item entry's name, code, Goods/Service, price, HSN, unit and rate, joined by "|".</summary>
-    Private Shared Function Entry(ByVal bill As FormNewPurchaseInvoice) As String
-        Return String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text})
-    End Function
-
-    Private Shared Function Lines(ByVal bill As FormNewPurchaseInvoice) As DataRow()
-        Return CType(bill.DataGridView1.DataSource, DataTable).Select("", "", DataViewRowState.CurrentRows)
-    End Function
-
     <Fact>
     Public Sub NewImportBill_SavesTheBillAndItsLines()
         Dim bill As FormNewPurchaseInvoice = NewBill()

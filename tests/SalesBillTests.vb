@@ -69,16 +69,6 @@ Public Class SalesBillTests
         Assert.Contains("Rupees Three Hundred Forty Eight Only", preview)
         Assert.Contains("Register", preview)
     End Sub
-    ''' <summary>The item entry's name, code, Goods/Service, price, HSN, unit and rate, joined by "|".</summary>
-    Private Shared Function Entry(ByVal bill As FormNewInvoice) As String
-        Return String.Join("|", {bill.ComboBoxItems.Text, bill.TextBoxItemCode.Text, bill.ComboBoxGS.Text, bill.TextBoxUnitPrice.Text, bill.TextBoxHSN.Text, bill.ComboBoxUOM.Text, bill.ComboBoxGSTRate.Text})
-    End Function
-
-    ''' <summary>The lines of the bill as its grid holds them.</summary>
-    Private Shared Function Lines(ByVal bill As FormNewInvoice) As DataRow()
-        Return CType(bill.DataGridView1.DataSource, DataTable).Select("", "", DataViewRowState.CurrentRows)
-    End Function
-
     <Theory>
     <InlineData("Delhi-07", "No", "0", "No", "100", 200.0, 36.0, 0.0, 0.0, 236.0)>
     <InlineData("Maharashtra-27", "No", "0", "No", "100", 200.0, 0.0, 18.0, 0.0, 236.0)>

@@ -208,6 +208,19 @@ Module Ui
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
+    ''' <summary>
+    ''' A sales or purchase bill's item entry: name, code, Goods/Service, price, HSN, unit and rate,
+    ''' joined by "|". The two bill forms name these controls alike.
+    ''' </summary>
+    Public Function Entry(ByVal bill As Form) As String
+        Return String.Join("|", {"ComboBoxItems", "TextBoxItemCode", "ComboBoxGS", "TextBoxUnitPrice", "TextBoxHSN", "ComboBoxUOM", "ComboBoxGSTRate"}.Select(Function(name) bill.Controls.Find(name, True)(0).Text))
+    End Function
+
+    ''' <summary>The lines of a sales or purchase bill as its grid holds them.</summary>
+    Public Function Lines(ByVal bill As Form) As DataRow()
+        Return CType(CType(bill.Controls.Find("DataGridView1", True)(0), DataGridView).DataSource, DataTable).Select("", "", DataViewRowState.CurrentRows)
+    End Function
+
     ''' <summary>Lets the shown forms handle their events for a while.</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
