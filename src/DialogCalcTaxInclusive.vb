@@ -19,7 +19,7 @@ Public Class DialogCalcTaxInclusive
         ComboBoxGSTRate.SelectedIndex = 5
     End Sub
 
-    Private Sub TextBoxUnitPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxTotalPrice.KeyPress
+    Private Sub TextBoxTotalPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxTotalPrice.KeyPress
         If Asc(e.KeyChar) = 13 OrElse
             Asc(e.KeyChar) = 8 OrElse
             IsNumeric(e.KeyChar) OrElse
@@ -36,7 +36,7 @@ Public Class DialogCalcTaxInclusive
         End If
     End Sub
 
-    Private Sub TextBoxUnitPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxTotalPrice.TextChanged
+    Private Sub TextBoxTotalPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxTotalPrice.TextChanged
         Calculate()
     End Sub
 

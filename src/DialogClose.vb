@@ -6,9 +6,9 @@ Public Class DialogClose
     Private lNewPath As String
     Private Sub DialogClose_Activated(sender As System.Object, e As System.EventArgs) Handles MyBase.Activated
     End Sub
-    Private Sub Dialog1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub DialogClose_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     End Sub
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DialogClose_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Con.Close()
         Try
             If gActiveFile <> "" Then

@@ -26,9 +26,9 @@ Partial Class DialogGSTR
         Me.OK_Button = New System.Windows.Forms.Button()
         Me.Cancel_Button = New System.Windows.Forms.Button()
         Me.Label17 = New System.Windows.Forms.Label()
-        Me.DateTimePickerInvoiceDate = New System.Windows.Forms.DateTimePicker()
+        Me.DateTimePickerFrom = New System.Windows.Forms.DateTimePicker()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker()
+        Me.DateTimePickerTo = New System.Windows.Forms.DateTimePicker()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.DGVb2b = New System.Windows.Forms.DataGridView()
@@ -90,15 +90,15 @@ Partial Class DialogGSTR
         Me.Label17.TabIndex = 4
         Me.Label17.Text = "Choose Period From:"
         '
-        'DateTimePickerInvoiceDate
+        'DateTimePickerFrom
         '
-        Me.DateTimePickerInvoiceDate.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DateTimePickerInvoiceDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DateTimePickerInvoiceDate.Location = New System.Drawing.Point(203, 25)
-        Me.DateTimePickerInvoiceDate.Name = "DateTimePickerInvoiceDate"
-        Me.DateTimePickerInvoiceDate.Size = New System.Drawing.Size(141, 22)
-        Me.DateTimePickerInvoiceDate.TabIndex = 5
-        Me.DateTimePickerInvoiceDate.TabStop = False
+        Me.DateTimePickerFrom.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DateTimePickerFrom.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DateTimePickerFrom.Location = New System.Drawing.Point(203, 25)
+        Me.DateTimePickerFrom.Name = "DateTimePickerFrom"
+        Me.DateTimePickerFrom.Size = New System.Drawing.Size(141, 22)
+        Me.DateTimePickerFrom.TabIndex = 5
+        Me.DateTimePickerFrom.TabStop = False
         '
         'Label1
         '
@@ -110,15 +110,15 @@ Partial Class DialogGSTR
         Me.Label1.TabIndex = 4
         Me.Label1.Text = "Choose Period To:"
         '
-        'DateTimePicker1
+        'DateTimePickerTo
         '
-        Me.DateTimePicker1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DateTimePicker1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DateTimePicker1.Location = New System.Drawing.Point(203, 66)
-        Me.DateTimePicker1.Name = "DateTimePicker1"
-        Me.DateTimePicker1.Size = New System.Drawing.Size(141, 22)
-        Me.DateTimePicker1.TabIndex = 5
-        Me.DateTimePicker1.TabStop = False
+        Me.DateTimePickerTo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DateTimePickerTo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DateTimePickerTo.Location = New System.Drawing.Point(203, 66)
+        Me.DateTimePickerTo.Name = "DateTimePickerTo"
+        Me.DateTimePickerTo.Size = New System.Drawing.Size(141, 22)
+        Me.DateTimePickerTo.TabIndex = 5
+        Me.DateTimePickerTo.TabStop = False
         '
         'TabControl1
         '
@@ -207,9 +207,9 @@ Partial Class DialogGSTR
         Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(644, 475)
         Me.Controls.Add(Me.TabControl1)
-        Me.Controls.Add(Me.DateTimePicker1)
+        Me.Controls.Add(Me.DateTimePickerTo)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.DateTimePickerInvoiceDate)
+        Me.Controls.Add(Me.DateTimePickerFrom)
         Me.Controls.Add(Me.Label17)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -235,9 +235,9 @@ Partial Class DialogGSTR
     Friend WithEvents OK_Button As System.Windows.Forms.Button
     Friend WithEvents Cancel_Button As System.Windows.Forms.Button
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents DateTimePickerInvoiceDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePickerFrom As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePickerTo As System.Windows.Forms.DateTimePicker
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents DGVb2b As System.Windows.Forms.DataGridView

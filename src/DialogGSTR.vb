@@ -40,7 +40,7 @@ Public Class DialogGSTR
 
     End Sub
 
-    Private Sub DateTimePicker_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePickerInvoiceDate.ValueChanged, DateTimePicker1.ValueChanged
+    Private Sub DateTimePicker_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePickerFrom.ValueChanged, DateTimePickerTo.ValueChanged
         FillGSTR()
     End Sub
 
@@ -54,7 +54,7 @@ Public Class DialogGSTR
         DGVb2b.Rows.Clear()
         DGVb2cl.Rows.Clear()
         DGVb2cs.Rows.Clear()
-        Dim InvoiceDate As String = "[Invoice_Date] >= #" & Format(DateTimePickerInvoiceDate.Value, "MM/dd/yyyy") & "# AND  [Invoice_Date] <= #" & Format(DateTimePicker1.Value, "MM/dd/yyyy") & "#"
+        Dim InvoiceDate As String = "[Invoice_Date] >= #" & Format(DateTimePickerFrom.Value, "MM/dd/yyyy") & "# AND  [Invoice_Date] <= #" & Format(DateTimePickerTo.Value, "MM/dd/yyyy") & "#"
 
         For Each Bill As DataRow In DataTable_Invoice.Select(InvoiceDate, "Invoice_Number")
             Dim GSTIN As String = Bill("GSTIN_of_Billing_Address").ToString

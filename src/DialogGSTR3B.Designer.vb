@@ -25,7 +25,7 @@ Partial Class DialogGSTR3B
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.OK_Button = New System.Windows.Forms.Button()
         Me.Cancel_Button = New System.Windows.Forms.Button()
-        Me.ComboBox2 = New System.Windows.Forms.ComboBox()
+        Me.ComboBoxMonth = New System.Windows.Forms.ComboBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         Me.TableLayoutPanel1.SuspendLayout()
@@ -65,15 +65,15 @@ Partial Class DialogGSTR3B
         Me.Cancel_Button.TabIndex = 1
         Me.Cancel_Button.Text = "Cancel"
         '
-        'ComboBox2
+        'ComboBoxMonth
         '
-        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox2.FormattingEnabled = True
-        Me.ComboBox2.Items.AddRange(New Object() {"July", "August"})
-        Me.ComboBox2.Location = New System.Drawing.Point(134, 17)
-        Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.Size = New System.Drawing.Size(132, 21)
-        Me.ComboBox2.TabIndex = 8
+        Me.ComboBoxMonth.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxMonth.FormattingEnabled = True
+        Me.ComboBoxMonth.Items.AddRange(New Object() {"July", "August"})
+        Me.ComboBoxMonth.Location = New System.Drawing.Point(134, 17)
+        Me.ComboBoxMonth.Name = "ComboBoxMonth"
+        Me.ComboBoxMonth.Size = New System.Drawing.Size(132, 21)
+        Me.ComboBoxMonth.TabIndex = 8
         '
         'Label6
         '
@@ -91,7 +91,7 @@ Partial Class DialogGSTR3B
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(319, 106)
-        Me.Controls.Add(Me.ComboBox2)
+        Me.Controls.Add(Me.ComboBoxMonth)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -109,7 +109,7 @@ Partial Class DialogGSTR3B
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents OK_Button As System.Windows.Forms.Button
     Friend WithEvents Cancel_Button As System.Windows.Forms.Button
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMonth As System.Windows.Forms.ComboBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
 

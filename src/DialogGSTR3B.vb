@@ -14,8 +14,8 @@ Public Class DialogGSTR3B
         Me.Close()
     End Sub
     Private Sub DialogGSTR3B_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Selecting the first month keeps ComboBox2.Text non-empty, which the month parsing needs.
-        ComboBox2.SelectedIndex = 0
+        ' Selecting the first month keeps ComboBoxMonth.Text non-empty, which the month parsing needs.
+        ComboBoxMonth.SelectedIndex = 0
     End Sub
     Public Sub TwoDArrayToCSV(ByVal DataArray As String(,))
 
@@ -27,11 +27,10 @@ Public Class DialogGSTR3B
 
         ' gGSTR3BPath is joined to the organisation name directly, so it must end with a path
         ' separator. An existing file for the same month is overwritten.
-        Dim File As String = gGSTR3BPath & gOrganisationName & "\" & ComboBox2.Text & "-GSTR3B.gst"
+        Dim File As String = gGSTR3BPath & gOrganisationName & "\" & ComboBoxMonth.Text & "-GSTR3B.gst"
         If Not Directory.Exists(Path.GetDirectoryName(File)) Then Directory.CreateDirectory(Path.GetDirectoryName(File))
-        Dim filepath As String = File
 
-        objWriter = New System.IO.StreamWriter(filepath)
+        objWriter = New System.IO.StreamWriter(File)
         objWriter.WriteLine("ObbeBex file - [BillBook][GSTR3B] Version:12")
         objWriter.WriteLine("Please Note: Please upload this file on ObbeBex.example.  Do not tamper with this file. If tampered, the output might be inconsistent - Brightfield ObbeBex.example")
         objWriter.WriteLine(">>")
@@ -61,7 +60,7 @@ Public Class DialogGSTR3B
         ' Rows 0-82, columns 0-9; every row is written to the file, filled or not. State rows
         ' start at 13, so DataTable_State may hold at most 70 rows.
         Dim GSTR3B_Array(82, 9) As String
-        Dim ComboText As String = ComboBox2.Text
+        Dim ComboText As String = ComboBoxMonth.Text
         ' The items are English month names, so the current culture must use them for ParseExact
         ' to succeed. The year is fixed at 2017.
         Dim ComboMonth As Integer = Date.ParseExact(ComboText, "MMMM", CultureInfo.CurrentCulture).Month
@@ -236,10 +235,10 @@ Public Class DialogGSTR3B
         GSTR3B_Array(74, 3) = CgstUsed
         Dim SgstUsed As Double = Math.Min(IGSTPayable - CgstUsed, SGSTOutput)
         GSTR3B_Array(74, 4) = SgstUsed
-        Dim mIGSTPayable2 As Double = Math.Min(CGSTPayable, IGSTOutput)
-        GSTR3B_Array(75, 2) = mIGSTPayable2
-        Dim SGSTPayable2 As Double = Math.Min(SGSTPayable, IGSTOutput - mIGSTPayable2)
-        GSTR3B_Array(76, 2) = SGSTPayable2
+        Dim IgstUsedForCgst As Double = Math.Min(CGSTPayable, IGSTOutput)
+        GSTR3B_Array(75, 2) = IgstUsedForCgst
+        Dim IgstUsedForSgst As Double = Math.Min(SGSTPayable, IGSTOutput - IgstUsedForCgst)
+        GSTR3B_Array(76, 2) = IgstUsedForSgst
 
         TwoDArrayToCSV(GSTR3B_Array)
 

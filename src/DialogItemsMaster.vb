@@ -23,26 +23,26 @@ Public Class DialogItemsMaster
 
 
             '** adding new item
-            Dim Tp As DataTable : Tp = DataTable_Items.Clone
-            ' Tp is an empty copy of the item table's columns, so the new row is built with the
+            Dim NewItemTable As DataTable : NewItemTable = DataTable_Items.Clone
+            ' NewItemTable is an empty copy of the item table's columns, so the new row is built with the
             ' same columns before its values are copied across.
-            Tp.Rows.Add()
-            Tp.Rows(0).Item("Item_Code") = TextBoxItemCode.Text
-            Tp.Rows(0).Item("Goods_Service") = ComboBoxGS.Text
-            Tp.Rows(0).Item("Item_Name") = TextBoxItemName.Text
-            Tp.Rows(0).Item("HSN_SAC") = TextBoxHSN.Text
-            Tp.Rows(0).Item("HSN_SAC_Description") = TextBoxHSNDesc.Text
-            Tp.Rows(0).Item("UOM") = ComboBoxUOM.Text
+            NewItemTable.Rows.Add()
+            NewItemTable.Rows(0).Item("Item_Code") = TextBoxItemCode.Text
+            NewItemTable.Rows(0).Item("Goods_Service") = ComboBoxGS.Text
+            NewItemTable.Rows(0).Item("Item_Name") = TextBoxItemName.Text
+            NewItemTable.Rows(0).Item("HSN_SAC") = TextBoxHSN.Text
+            NewItemTable.Rows(0).Item("HSN_SAC_Description") = TextBoxHSNDesc.Text
+            NewItemTable.Rows(0).Item("UOM") = ComboBoxUOM.Text
             ' Prefixing "0" turns an empty box into 0 instead of a conversion error and leaves
             ' typed values unchanged: "" gives 0, ".5" gives 0.5, "12" gives 12.
-            Tp.Rows(0).Item("Unit_Price") = CDbl("0" & TextBoxPrice.Text)
-            Tp.Rows(0).Item("GST_Rate") = CDbl("0" & ComboBoxGSTRate.Text)
+            NewItemTable.Rows(0).Item("Unit_Price") = CDbl("0" & TextBoxPrice.Text)
+            NewItemTable.Rows(0).Item("GST_Rate") = CDbl("0" & ComboBoxGSTRate.Text)
 
             ' GST rate and cess are not checked above, so leaving them blank stores 0.
-            Tp.Rows(0).Item("Cess_Rate") = CDbl("0" & TextBoxCess.Text)
+            NewItemTable.Rows(0).Item("Cess_Rate") = CDbl("0" & TextBoxCess.Text)
 
 
-            DataTable_Items.Rows.Add(Tp.Rows(0).ItemArray)
+            DataTable_Items.Rows.Add(NewItemTable.Rows(0).ItemArray)
             ' The row must already be in DataTable_Items, because Update writes its added rows
             ' back through the adapter; LoadItems runs only after that save.
             DataAdapter_Items.Update(DataTable_Items)

@@ -49,7 +49,7 @@ Partial Public Class FormNewInvoice
         DeterminieIntraorInterSupply()
 
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxItems.SelectedIndexChanged
+    Private Sub ComboBoxItems_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxItems.SelectedIndexChanged
         Try
 
             If ComboBoxItems.SelectedIndex > -1 Then
@@ -259,7 +259,7 @@ Partial Public Class FormNewInvoice
     ''' Each check below stops the save and focuses the offending field, so nothing is written until
     ''' all of them pass.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
+    Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
         Dim tmpDataTable As DataTable
 
         If TextBoxInvoiceNumber.Text = "" Then

@@ -69,7 +69,7 @@ Partial Public Class FormNewInvoice
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Invoice_Type") = Trim(ComboBoxInvoiceType.Text)
 
         ' Invoice types from the fifth list entry onward (SelectedIndex 4 and up) count as
-        ' exports. Button3_Click uses the same threshold for its shipping checks, so both places
+        ' exports. ButtonAdd_Click uses the same threshold for its shipping checks, so both places
         ' must change together.
         If ComboBoxInvoiceType.SelectedIndex > 3 Then
             DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Shipping_Bill_No") = Trim(TextBoxExportNumber.Text)
@@ -112,10 +112,9 @@ Partial Public Class FormNewInvoice
     ''' usually moves to the matching tab, and exits without adding the line. On success the line is
     ''' added and the catalogue item is created or updated.
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub ButtonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAdd.Click
 
-        Dim GRidrow() As DataRow
-        Dim tmpint As Integer
+        Dim dtSelectedRow() As DataRow
         Dim TmpDataTable_Item As DataTable
 
         ' A blank reverse-charge choice is set to "No" before any check runs.
@@ -296,17 +295,17 @@ Partial Public Class FormNewInvoice
             ' Single quotes are doubled so a name containing an apostrophe still forms a valid
             ' Select filter. Only the first matching row is updated. With no match, the catalogue
             ' is left unchanged.
-            GRidrow = DataTable_Items.Select("Item_Name = '" & Replace(ComboBoxItems.Text, "'", "''") & "'")
+            dtSelectedRow = DataTable_Items.Select("Item_Name = '" & Replace(ComboBoxItems.Text, "'", "''") & "'")
 
-            If GRidrow.Length > 0 Then
-                GRidrow(0).Item("Item_Code") = TextBoxItemCode.Text
-                GRidrow(0).Item("Item_Name") = ComboBoxItems.Text
-                GRidrow(0).Item("Goods_Service") = ComboBoxGS.Text
-                GRidrow(0).Item("HSN_SAC") = TextBoxHSN.Text
-                GRidrow(0).Item("UOM") = ComboBoxUOM.Text
-                GRidrow(0).Item("Unit_Price") = ToNumber(TextBoxUnitPrice.Text)
-                GRidrow(0).Item("GST_Rate") = ToNumber(ComboBoxGSTRate.Text)
-                GRidrow(0).Item("Cess_Rate") = ToNumber(TextBoxCessRate.Text)
+            If dtSelectedRow.Length > 0 Then
+                dtSelectedRow(0).Item("Item_Code") = TextBoxItemCode.Text
+                dtSelectedRow(0).Item("Item_Name") = ComboBoxItems.Text
+                dtSelectedRow(0).Item("Goods_Service") = ComboBoxGS.Text
+                dtSelectedRow(0).Item("HSN_SAC") = TextBoxHSN.Text
+                dtSelectedRow(0).Item("UOM") = ComboBoxUOM.Text
+                dtSelectedRow(0).Item("Unit_Price") = ToNumber(TextBoxUnitPrice.Text)
+                dtSelectedRow(0).Item("GST_Rate") = ToNumber(ComboBoxGSTRate.Text)
+                dtSelectedRow(0).Item("Cess_Rate") = ToNumber(TextBoxCessRate.Text)
                 DataAdapter_Items.Update(DataTable_Items)
             End If
         End If
@@ -327,9 +326,7 @@ Partial Public Class FormNewInvoice
         ActiveDataSourceForItems.ResumeBinding()
         ClearItems()
 
-        tmpint = MsgBox("Do you wish to add another item to this Bill?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Add another Item?")
-
-        If tmpint = MsgBoxResult.Yes Then
+        If MsgBox("Do you wish to add another item to this Bill?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Add another Item?") = MsgBoxResult.Yes Then
             ComboBoxItems.Focus()
         Else
             ButtonSave.Focus()

@@ -279,7 +279,7 @@ Partial Public Class FormNewInvoice
     Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
         CheckHSN()
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxGSTRate.SelectedIndexChanged
+    Private Sub ComboBoxGSTRate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxGSTRate.SelectedIndexChanged
         doCalc()
     End Sub
 

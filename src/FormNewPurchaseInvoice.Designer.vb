@@ -80,7 +80,7 @@ Partial Class FormNewPurchaseInvoice
         Me.TextBoxHSN = New System.Windows.Forms.TextBox
         Me.Label28 = New System.Windows.Forms.Label
         Me.Label24 = New System.Windows.Forms.Label
-        Me.Button3 = New System.Windows.Forms.Button
+        Me.ButtonAdd = New System.Windows.Forms.Button
         Me.TextBoxTotalItemValue = New System.Windows.Forms.TextBox
         Me.Label25 = New System.Windows.Forms.Label
         Me.Label26 = New System.Windows.Forms.Label
@@ -900,18 +900,18 @@ Partial Class FormNewPurchaseInvoice
         Me.Label24.TabIndex = 2
         Me.Label24.Text = "GST Rate %"
         '
-        'Button3
+        'ButtonAdd
         '
-        Me.Button3.BackColor = System.Drawing.Color.RoyalBlue
-        Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.ForeColor = System.Drawing.Color.White
-        Me.Button3.Location = New System.Drawing.Point(340, 380)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(177, 36)
-        Me.Button3.TabIndex = 13
-        Me.Button3.Text = "&Add this Item to Bill >"
-        Me.Button3.UseVisualStyleBackColor = False
+        Me.ButtonAdd.BackColor = System.Drawing.Color.RoyalBlue
+        Me.ButtonAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ButtonAdd.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonAdd.ForeColor = System.Drawing.Color.White
+        Me.ButtonAdd.Location = New System.Drawing.Point(340, 380)
+        Me.ButtonAdd.Name = "ButtonAdd"
+        Me.ButtonAdd.Size = New System.Drawing.Size(177, 36)
+        Me.ButtonAdd.TabIndex = 13
+        Me.ButtonAdd.Text = "&Add this Item to Bill >"
+        Me.ButtonAdd.UseVisualStyleBackColor = False
         '
         'TextBoxTotalItemValue
         '
@@ -991,7 +991,7 @@ Partial Class FormNewPurchaseInvoice
         Me.GroupBox2.Controls.Add(Me.Label26)
         Me.GroupBox2.Controls.Add(Me.Label25)
         Me.GroupBox2.Controls.Add(Me.TextBoxTotalItemValue)
-        Me.GroupBox2.Controls.Add(Me.Button3)
+        Me.GroupBox2.Controls.Add(Me.ButtonAdd)
         Me.GroupBox2.Controls.Add(Me.Label24)
         Me.GroupBox2.Controls.Add(Me.Label28)
         Me.GroupBox2.Controls.Add(Me.TextBoxHSN)

@@ -192,7 +192,7 @@ Partial Public Class FormNewPurchaseInvoice
         doCalc()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
+    Private Sub ButtonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
         If TextBoxSupplierInvoiceNumber.Text = "" Then
             MsgBox("Check Invoice Number.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, gProductName)
             TextBoxSupplierInvoiceNumber.Focus()

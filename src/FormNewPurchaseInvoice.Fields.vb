@@ -73,11 +73,11 @@ Partial Public Class FormNewPurchaseInvoice
 
     End Sub
 
-    Private Sub TextBoxInvoiceNumber_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBoxSupplierInvoiceNumber.KeyPress
+    Private Sub TextBoxSupplierInvoiceNumber_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBoxSupplierInvoiceNumber.KeyPress
 
     End Sub
 
-    Private Sub TextBoxInvoiceNumber_TextChanged(sender As Object, e As EventArgs) Handles TextBoxSupplierInvoiceNumber.TextChanged
+    Private Sub TextBoxSupplierInvoiceNumber_TextChanged(sender As Object, e As EventArgs) Handles TextBoxSupplierInvoiceNumber.TextChanged
 
 
     End Sub
@@ -183,7 +183,7 @@ Partial Public Class FormNewPurchaseInvoice
         Call CheckHSN()
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(sender As System.Object, e As System.EventArgs) Handles ComboBoxGSTRate.SelectedIndexChanged
+    Private Sub ComboBoxGSTRate_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBoxGSTRate.SelectedIndexChanged
 
         doCalc()
 

@@ -3,7 +3,7 @@ Partial Class FormNewPurchaseInvoice
 
 
 
-    Private Sub FormNewInvoice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormNewPurchaseInvoice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         ' The next invoice number is one above the value GetmaxInvoice returns for Counter_ID. For
@@ -53,7 +53,7 @@ Partial Class FormNewPurchaseInvoice
 
     End Sub
 
-    Private Sub FormNewInvoice_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FormNewPurchaseInvoice_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         isFormActive = True
 
         ' These columns are hidden by position, so they depend on the column order of
@@ -101,7 +101,7 @@ Partial Class FormNewPurchaseInvoice
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxItems.SelectedIndexChanged
+    Private Sub ComboBoxItems_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxItems.SelectedIndexChanged
 
         Try
             If ComboBoxItems.SelectedIndex > -1 Then

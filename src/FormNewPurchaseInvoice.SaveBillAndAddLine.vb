@@ -91,7 +91,7 @@ Partial Public Class FormNewPurchaseInvoice
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub ButtonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAdd.Click
 
         ' A blank reverse charge choice is treated as "No" before the checks below.
         If ComboBoxReverseCharge.Text = "" Then
@@ -336,7 +336,7 @@ Partial Public Class FormNewPurchaseInvoice
 
     Public Sub LoadTotalValues()
 
-        Dim tmpint As Integer = -1
+        Dim newColNo As Integer = -1
 
         ' The first call builds ten columns and one row; each later call only overwrites that
         ' row's cells.
@@ -347,79 +347,79 @@ Partial Public Class FormNewPurchaseInvoice
             ' below.
             DataGridView2.Rows.Add(1)
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = PriceXQuanity()
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuanity()
 
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total Discount", "Total Discount")
             ' Totals are shown with thousand separators and two decimals, e.g. 1234567.5 shows as
             ' "1,234,567.50".
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Discount_Value")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Discount_Value")), "#,##0.00")
 
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total Taxable Value", "Total Taxable Value")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Taxable_Value")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Taxable_Value")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total IGST", "Total IGST")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("IGST")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("IGST")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total CGST", "Total CGST")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("CGST")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("CGST")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total SGST", "Total SGST")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("SGST")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("SGST")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total GST", "Total GST")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("GST")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("GST")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total Cess", "Total Cess")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Cess")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Cess")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total Tax and Cess", "Total Tax and Cess")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Total_Tax_and_Cess")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Total_Tax_and_Cess")), "#,##0.00")
 
-            tmpint = tmpint + 1
+            newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total Invoice Value", "Total Invoice Value")
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Total_Item_Value")), "#,##0.00")
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Total_Item_Value")), "#,##0.00")
 
         Else
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = PriceXQuanity()
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuanity()
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Discount_Value")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Discount_Value")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Taxable_Value")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Taxable_Value")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("IGST")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("IGST")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("CGST")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("CGST")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("SGST")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("SGST")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("GST")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("GST")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Cess")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Cess")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Total_Tax_and_Cess")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Total_Tax_and_Cess")), "#,##0.00")
 
-            tmpint = tmpint + 1
-            DataGridView2.Rows(0).Cells(tmpint).Value = Format(ToNumber(SumGridCol("Total_Item_Value")), "#,##0.00")
+            newColNo = newColNo + 1
+            DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Total_Item_Value")), "#,##0.00")
 
         End If
 

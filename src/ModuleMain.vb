@@ -265,8 +265,6 @@ Module ModuleMain
             oCmd.Connection = Con
             Return oCmd.ExecuteNonQuery
         Catch ex As Exception
-            Dim sMsg As String
-            sMsg = "Error at ExecuteSQL: '" & vbNewLine & "' ''Query: ['" & sSQL & "']"
             ExecuteSQL = 0
             MsgBox(ex.Message, vbCritical)
         End Try
@@ -285,10 +283,8 @@ Module ModuleMain
             End If
             GetData = oDt
         Catch ex As Exception
-            Dim sMsg As String = "Error at getdata: '" & vbNewLine & vbNewLine & "' 'Query: ['" & sSQL & "']"
             MsgBox(ex.Message, vbCritical)
-            Dim dt As New DataTable
-            Return dt
+            Return New DataTable
         End Try
     End Function
 #End Region

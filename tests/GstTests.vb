@@ -15,7 +15,7 @@ Public Class GstTests
         LoadInvoice()
         LoadPurchaseInvoice()
         OnDialog(Of DialogGSTR3B)(Sub(f)
-                                       f.ComboBox2.SelectedItem = month
+                                       f.ComboBoxMonth.SelectedItem = month
                                        OnMessage()
                                        ' Opening the folder afterwards fails under Mono's shell execute (see the README).
                                        Try
@@ -91,8 +91,8 @@ Public Class GstTests
         ExecuteSQL("INSERT INTO Invoice_items (Invoice_ID, Item_ID, GST_Rate, Taxable_Value, Cess) VALUES (1, 1, 18, 100, 0), (1, 2, 12, 50, 0), (1, 3, 18, 50, 0), (2, 1, 18, 100, 12), (2, 2, 18, 20, 0), (3, 1, 18, 100, 0)")
         LoadInvoice()
         OnDialog(Of DialogGSTR)(Sub(f)
-                                     f.DateTimePickerInvoiceDate.Value = #7/5/2017#
-                                     f.DateTimePicker1.Value = #7/31/2017#
+                                     f.DateTimePickerFrom.Value = #7/5/2017#
+                                     f.DateTimePickerTo.Value = #7/31/2017#
                                      f.OK_Button.PerformClick()
                                  End Sub)
         OnMessage()

@@ -21,7 +21,7 @@ Public Class PurchaseBillTests
         If bill.ComboBoxUOM.Text = "" Then bill.ComboBoxUOM.SelectedIndex = 0
         bill.TextBoxQuantity.Text = quantity
         OnMessage("No")
-        Run(Sub() bill.Button3.PerformClick())
+        Run(Sub() bill.ButtonAdd.PerformClick())
     End Sub
 
     <Fact>
@@ -117,7 +117,7 @@ Public Class PurchaseBillTests
         If fault = "reverse charge at zero rate" Then bill.ComboBoxGSTRate.SelectedIndex = 0
         bill.TextBoxQuantity.Text = "1"
         OnMessage()
-        Run(Sub() bill.Button3.PerformClick())
+        Run(Sub() bill.ButtonAdd.PerformClick())
         Assert.Equal(message, Messages(0))
         Assert.Empty(Lines(bill))
     End Sub

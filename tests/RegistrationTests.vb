@@ -43,7 +43,7 @@ Public Class RegistrationTests
         Choose(bill.ComboBoxItems, "Pen")
         bill.TextBoxQuantity.Text = "1"
         OnMessage("No")
-        Run(Sub() bill.Button3.PerformClick())
+        Run(Sub() bill.ButtonAdd.PerformClick())
 
         OnMessage()
         OnDialog(Of DialogRegister)(Sub(f) f.Cancel_Button.PerformClick())

@@ -27,7 +27,7 @@ Public Class SalesBillTests
         If bill.ComboBoxUOM.Text = "" Then bill.ComboBoxUOM.SelectedIndex = 0
         bill.TextBoxQuantity.Text = quantity
         OnMessage("No")
-        Run(Sub() bill.Button3.PerformClick())
+        Run(Sub() bill.ButtonAdd.PerformClick())
     End Sub
 
     <Fact>
@@ -120,7 +120,7 @@ Public Class SalesBillTests
             Case "bad e-commerce GSTIN" : bill.TextBoxECOMGSTIN.Text = "07AAA"
         End Select
         OnMessage()
-        Run(Sub() bill.Button3.PerformClick())
+        Run(Sub() bill.ButtonAdd.PerformClick())
         Assert.Equal(message, Messages(0))
         Assert.Empty(Lines(bill))
     End Sub
