@@ -20,11 +20,9 @@ Module CheckDBStructure
     Sub Check_Create_Fields()
         Try
 
-            Dim c As Integer = 0
-
             DialogProcessing.Show()
             ' This reuses the OleDb connection string, so Con must already be open.
-            ' Check_Create_Fields_Admin or GetFiledsinTable sets it up. The ADOX calls below go
+            ' Check_Create_Fields_Admin or GetFieldsInTable sets it up. The ADOX calls below go
             ' through ADODBCon, while the closing ALTER TABLE statements go through Con.
             ADODBCon.Open(Con.ConnectionString)
             AddFieldsInTable("Invoice", "Is_ReverseCharge", DataTypeEnum.adVarWChar, 3)
@@ -131,34 +129,34 @@ Module CheckDBStructure
     ''' into LONGTEXT. This runs on Con without opening anything itself.
     ''' </summary>
     Sub CheckColumns_DataTypes()
-        AlterTableX2("Invoice", "Total_Price", "DOUBLE")
-        AlterTableX2("Invoice", "Total_Discount", "DOUBLE")
-        AlterTableX2("Invoice", "Taxable_Value", "DOUBLE")
-        AlterTableX2("Invoice", "Total_CGST", "DOUBLE")
-        AlterTableX2("Invoice", "Total_SGST", "DOUBLE")
-        AlterTableX2("Invoice", "Total_IGST", "DOUBLE")
-        AlterTableX2("Invoice", "Total_GST", "DOUBLE")
-        AlterTableX2("Invoice", "Total_Cess", "DOUBLE")
-        AlterTableX2("Invoice", "Total_GST_with_Cess", "DOUBLE")
-        AlterTableX2("Invoice", "Total_Invoice_Value", "DOUBLE")
-        AlterTableX2("Organisation", "Declaration", "LONGTEXT")
-        AlterTableX2("Invoice_items", "Unit_Price", "DOUBLE")
-        AlterTableX2("Invoice_items", "Quantity", "DOUBLE")
-        AlterTableX2("Invoice_items", "Discount_percentage", "DOUBLE")
-        AlterTableX2("Invoice_items", "Discount_Value", "DOUBLE")
-        AlterTableX2("Invoice_items", "Taxable_Value", "DOUBLE")
-        AlterTableX2("Invoice_items", "GST_Rate", "DOUBLE")
-        AlterTableX2("Invoice_items", "IGST_Rate", "DOUBLE")
-        AlterTableX2("Invoice_items", "IGST", "DOUBLE")
-        AlterTableX2("Invoice_items", "CGST_Rate", "DOUBLE")
-        AlterTableX2("Invoice_items", "CGST", "DOUBLE")
-        AlterTableX2("Invoice_items", "SGST_Rate", "DOUBLE")
-        AlterTableX2("Invoice_items", "SGST", "DOUBLE")
-        AlterTableX2("Invoice_items", "Cess_Rate", "DOUBLE")
-        AlterTableX2("Invoice_items", "Cess", "DOUBLE")
-        AlterTableX2("Invoice_items", "GST", "DOUBLE")
-        AlterTableX2("Invoice_items", "Total_Tax_and_Cess", "DOUBLE")
-        AlterTableX2("Invoice_items", "Total_Item_Value", "DOUBLE")
+        AlterColumnType("Invoice", "Total_Price", "DOUBLE")
+        AlterColumnType("Invoice", "Total_Discount", "DOUBLE")
+        AlterColumnType("Invoice", "Taxable_Value", "DOUBLE")
+        AlterColumnType("Invoice", "Total_CGST", "DOUBLE")
+        AlterColumnType("Invoice", "Total_SGST", "DOUBLE")
+        AlterColumnType("Invoice", "Total_IGST", "DOUBLE")
+        AlterColumnType("Invoice", "Total_GST", "DOUBLE")
+        AlterColumnType("Invoice", "Total_Cess", "DOUBLE")
+        AlterColumnType("Invoice", "Total_GST_with_Cess", "DOUBLE")
+        AlterColumnType("Invoice", "Total_Invoice_Value", "DOUBLE")
+        AlterColumnType("Organisation", "Declaration", "LONGTEXT")
+        AlterColumnType("Invoice_items", "Unit_Price", "DOUBLE")
+        AlterColumnType("Invoice_items", "Quantity", "DOUBLE")
+        AlterColumnType("Invoice_items", "Discount_percentage", "DOUBLE")
+        AlterColumnType("Invoice_items", "Discount_Value", "DOUBLE")
+        AlterColumnType("Invoice_items", "Taxable_Value", "DOUBLE")
+        AlterColumnType("Invoice_items", "GST_Rate", "DOUBLE")
+        AlterColumnType("Invoice_items", "IGST_Rate", "DOUBLE")
+        AlterColumnType("Invoice_items", "IGST", "DOUBLE")
+        AlterColumnType("Invoice_items", "CGST_Rate", "DOUBLE")
+        AlterColumnType("Invoice_items", "CGST", "DOUBLE")
+        AlterColumnType("Invoice_items", "SGST_Rate", "DOUBLE")
+        AlterColumnType("Invoice_items", "SGST", "DOUBLE")
+        AlterColumnType("Invoice_items", "Cess_Rate", "DOUBLE")
+        AlterColumnType("Invoice_items", "Cess", "DOUBLE")
+        AlterColumnType("Invoice_items", "GST", "DOUBLE")
+        AlterColumnType("Invoice_items", "Total_Tax_and_Cess", "DOUBLE")
+        AlterColumnType("Invoice_items", "Total_Item_Value", "DOUBLE")
     End Sub
     ''' <summary>
     ''' Adds ColumnName to TableName through ADOX. A missing table is created first. Uses the
@@ -213,7 +211,7 @@ Module CheckDBStructure
     ''' Changes a column's type in place with a Jet ALTER TABLE statement on Con, which must already
     ''' be open. Table and column names go into the SQL unquoted, so they must not contain spaces.
     ''' </summary>
-    Sub AlterTableX2(ByVal TableName As String, ByVal ColumnName As String, ByVal DataType As String)
+    Sub AlterColumnType(ByVal TableName As String, ByVal ColumnName As String, ByVal DataType As String)
         Dim cmd As OleDbCommand
         Dim SqlString As String
         SqlString = "ALTER TABLE " & TableName & " ALTER COLUMN  " & ColumnName & " " & DataType
@@ -228,7 +226,7 @@ Module CheckDBStructure
 
     End Sub
     ''' <summary>
-    ''' Builds the same statement as AlterTableX2. DataType carries the whole clause, constraint
+    ''' Builds the same statement as AlterColumnType. DataType carries the whole clause, constraint
     ''' included, for example "COUNTER  PRIMARY KEY".
     ''' </summary>
     Sub AlterTableCreateIndex(ByVal TableName As String, ByVal ColumnName As String, ByVal DataType As String)
@@ -249,7 +247,7 @@ Module CheckDBStructure
     ''' Builds a listing of TableName's columns in the module field fieldName. Con is replaced by a
     ''' new open connection and stays open afterwards.
     ''' </summary>
-    Sub GetFiledsinTable(TableName As String)
+    Sub GetFieldsInTable(TableName As String)
         Dim ADOXTable As New ADOX.Table
         ' This local connection hides the module's ADODBCon, so closing it below leaves the module
         ' connection alone.

@@ -4,7 +4,7 @@ Partial Public Class FormNewInvoice
     Private Sub ComboBoxCustomer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxCustomer.SelectedIndexChanged
         If ComboBoxCustomer.SelectedIndex >= 0 Then
             Try
-                ' Exit Sub here leaves the whole handler, so DeterminieIntraorInterSupply below is
+                ' Exit Sub here leaves the whole handler, so DetermineIntraOrInterSupply below is
                 ' also skipped while the form is inactive.
                 If Not isFormActive Then Exit Sub
 
@@ -46,7 +46,7 @@ Partial Public Class FormNewInvoice
         End If
 
         ' This runs after either branch so the supply type follows the states just filled in.
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
 
     End Sub
     Private Sub ComboBoxItems_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxItems.SelectedIndexChanged
@@ -278,7 +278,7 @@ Partial Public Class FormNewInvoice
             Exit Sub
         End If
         ' The duplicate test uses the trimmed invoice number.
-        If CheckDuplicateInvoiceNunber(Trim(TextBoxInvoiceNumber.Text), "Invoice_Number", DataTable_Invoice) Then
+        If CheckDuplicateInvoiceNumber(Trim(TextBoxInvoiceNumber.Text), "Invoice_Number", DataTable_Invoice) Then
             MsgBox("This invoice number already exists.", MsgBoxStyle.Exclamation, gProductName)
             TextBoxInvoiceNumber.Focus()
             Exit Sub

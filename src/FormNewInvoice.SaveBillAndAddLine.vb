@@ -46,7 +46,7 @@ Partial Public Class FormNewInvoice
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Delivery_State") = tmpdatatable.Rows(0).Item("Delivery_State")
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Delivery_Country") = tmpdatatable.Rows(0).Item("Delivery_Country")
 
-        DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_Price") = PriceXQuanity()
+        DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_Price") = PriceXQuantity()
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_Discount") = SumGridCol("Discount_Value")
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Taxable_Value") = SumGridCol("Taxable_Value")
         DataTable_Invoice.Rows(DataTable_Invoice.Rows.Count - 1).Item("Total_CGST") = SumGridCol("CGST")

@@ -17,7 +17,7 @@ Partial Public Class FormNewInvoice
             newColNo = newColNo + 1
             ' Total price is summed from the grid rows themselves. Every other total is summed
             ' from TmpItemDatatablewithDataGrid.
-            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuanity()
+            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuantity()
 
             newColNo = newColNo + 1
             DataGridView2.Columns.Add("Total Discount", "Total Discount")
@@ -62,7 +62,7 @@ Partial Public Class FormNewInvoice
             ' Index 0 is Total Price, 1 is Total Discount, and so on through 9, Total Invoice
             ' Value.
             newColNo = newColNo + 1
-            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuanity()
+            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuantity()
 
             newColNo = newColNo + 1
             DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Discount_Value")), "#,##0.00")
@@ -101,7 +101,7 @@ Partial Public Class FormNewInvoice
     ''' Sum of Unit_Price times Quantity over all grid rows, rounded to two decimals through Format.
     ''' For example 2 x 10.255 plus 1 x 5 gives 25.51.
     ''' </summary>
-    Public Function PriceXQuanity() As Double
+    Public Function PriceXQuantity() As Double
         Dim total As Double
         total = 0
         For rws As Integer = 0 To DataGridView1.Rows.Count - 1
@@ -131,11 +131,11 @@ Partial Public Class FormNewInvoice
     End Function
 
     Private Sub ComboBoxDAddState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDAddState.SelectedIndexChanged
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
     End Sub
 
     Private Sub ComboBoxBAddState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxBAddState.SelectedIndexChanged
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
     End Sub
     ''' <summary>
     ''' Returns 1 for intra-state supply (CGST + SGST) and 2 for inter-state supply (IGST). The
@@ -144,7 +144,7 @@ Partial Public Class FormNewInvoice
     ''' delivery B gives 2, billing B and delivery blank gives 2, and billing B and delivery A gives
     ''' 1.
     ''' </summary>
-    Function DeterminieIntraorInterSupply() As Integer
+    Function DetermineIntraOrInterSupply() As Integer
         Dim cond1 As Boolean
         cond1 = ComboBoxDAddState.Text = ModuleMain.gOrgState
         If cond1 Or (ComboBoxDAddState.Text = "" AndAlso ComboBoxBAddState.Text = ModuleMain.gOrgState) Or (ComboBoxDAddState.Text = "" AndAlso ComboBoxBAddState.Text = "") Then
@@ -180,7 +180,7 @@ Partial Public Class FormNewInvoice
         End If
         ' Runs in both cases so the tax label follows the new customer's states. After a clear it
         ' shows CGST + SGST, because both states are blank.
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
@@ -338,6 +338,6 @@ Partial Public Class FormNewInvoice
     Private Sub TextBoxDAddGSTIN_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxDAddGSTIN.TextChanged
         ' Recomputes the tax label whenever the delivery GSTIN changes, including when
         ' CopytoDelivery copies it.
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
     End Sub
 End Class

@@ -20,18 +20,18 @@ Partial Public Class FormNewPurchaseInvoice
     End Function
 
     Private Sub ComboBoxDAddState_SelectedIndexChanged(sender As Object, e As System.EventArgs)
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
     End Sub
 
     Private Sub ComboBoxBAddState_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxBAddState.SelectedIndexChanged
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
     End Sub
 
     ''' <summary>
     ''' Returns 1 for intra-state supply (CGST + SGST) and 2 for inter-state supply (IGST), and
     ''' rewrites the tax label to match.
     ''' </summary>
-    Function DeterminieIntraorInterSupply() As Integer
+    Function DetermineIntraOrInterSupply() As Integer
 
 
         ' A blank supplier state counts as intra-state, so a new or cleared supplier shows CGST +
@@ -65,7 +65,7 @@ Partial Public Class FormNewPurchaseInvoice
         End If
         ' Runs whether or not the fields were cleared, so the label always reflects the current
         ' state text.
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
 
     End Sub
 
@@ -257,7 +257,7 @@ Partial Public Class FormNewPurchaseInvoice
 
     Private Sub TextBoxBAddGSTIN_TextChanged(sender As Object, e As EventArgs) Handles TextBoxBAddGSTIN.TextChanged
         ' The tax decision reads only the state, but it is refreshed on every GSTIN edit as well.
-        Call DeterminieIntraorInterSupply()
+        Call DetermineIntraOrInterSupply()
 
     End Sub
 

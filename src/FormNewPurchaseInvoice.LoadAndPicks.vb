@@ -68,7 +68,7 @@ Partial Class FormNewPurchaseInvoice
     Private Sub ComboBoxCustomer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxCustomer.SelectedIndexChanged
         If ComboBoxCustomer.SelectedIndex >= 0 Then
             Try
-                ' Exit Sub leaves the whole handler, so DeterminieIntraorInterSupply is also
+                ' Exit Sub leaves the whole handler, so DetermineIntraOrInterSupply is also
                 ' skipped while the form is not yet active. The DataSource binding in Load raises
                 ' this event, and this guard keeps that from filling the address fields.
                 If Not isFormActive Then Exit Sub
@@ -97,7 +97,7 @@ Partial Class FormNewPurchaseInvoice
             ' before the supply type is determined.
             ComboBoxBAddState.Text = gOrgState
         End If
-        DeterminieIntraorInterSupply()
+        DetermineIntraOrInterSupply()
 
     End Sub
 

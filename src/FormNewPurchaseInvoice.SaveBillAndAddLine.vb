@@ -36,7 +36,7 @@ Partial Public Class FormNewPurchaseInvoice
         ' end in their two-digit code, e.g. "Maharashtra - 27" gives "27".
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Billing_State_Code") = Mid(tmpdatatable.Rows(0).Item("Billing_State"), Len(tmpdatatable.Rows(0).Item("Billing_State")) - 1)
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Billing_Country") = tmpdatatable.Rows(0).Item("Billing_Country")
-        DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_Price") = PriceXQuanity()
+        DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_Price") = PriceXQuantity()
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_Discount") = SumGridCol("Discount_Value")
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Taxable_Value") = SumGridCol("Taxable_Value")
         DataTable_Purchase_Invoice.Rows(DataTable_Purchase_Invoice.Rows.Count - 1).Item("Total_CGST") = SumGridCol("CGST")
@@ -348,7 +348,7 @@ Partial Public Class FormNewPurchaseInvoice
             DataGridView2.Rows.Add(1)
 
             newColNo = newColNo + 1
-            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuanity()
+            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuantity()
 
 
             newColNo = newColNo + 1
@@ -392,7 +392,7 @@ Partial Public Class FormNewPurchaseInvoice
 
         Else
             newColNo = newColNo + 1
-            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuanity()
+            DataGridView2.Rows(0).Cells(newColNo).Value = PriceXQuantity()
 
             newColNo = newColNo + 1
             DataGridView2.Rows(0).Cells(newColNo).Value = Format(ToNumber(SumGridCol("Discount_Value")), "#,##0.00")
@@ -433,7 +433,7 @@ Partial Public Class FormNewPurchaseInvoice
     ''' <summary>
     ''' Sums price times quantity across every row of the item grid.
     ''' </summary>
-    Public Function PriceXQuanity() As Double
+    Public Function PriceXQuantity() As Double
         Dim alltotals As Double = 0
 
         For i As Integer = 0 To DataGridView1.Rows.Count - 1

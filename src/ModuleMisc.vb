@@ -67,7 +67,7 @@ Module ModuleMisc
             Return 0
         End Try
     End Function
-    Public Function CheckDuplicateInvoiceNunber(ByVal checkWhichNumber As String, ByVal InvoiceField As String, ByVal TableName As DataTable) As Boolean
+    Public Function CheckDuplicateInvoiceNumber(ByVal checkWhichNumber As String, ByVal InvoiceField As String, ByVal TableName As DataTable) As Boolean
         Try
             Dim ObjInvoice As DataRow()
             Dim CopyTableName = TableName

@@ -4,9 +4,7 @@ Module ModuleNumToWords
     ''' CDbl throws if the string is not a number, so callers must pass numeric text.
     ''' </summary>
     Function numtowords(ByVal num As String)
-        Dim myNumber As Double
-        myNumber = CDbl(num)
-        Return SpellNumber((myNumber))
+        Return SpellNumber(CDbl(num))
     End Function
 
     ''' <summary>
@@ -15,10 +13,10 @@ Module ModuleNumToWords
     ''' Forty Five Thousand Six Hundred Seventy Eight, led by Rupees and ending in Only.
     ''' </summary>
     Public Function SpellNumber(ByVal MyNumber)
-        Dim Dollars, Cents As String, Temp As Integer
+        Dim Rupees, Paise As String, Temp As Integer
         ' Initialize value to null string.
-        Dollars = ""
-        Cents = ""
+        Rupees = ""
+        Paise = ""
         Dim Hundreds As String = ""
         ' place(1) stays unset so the last three digits get no place word.
         Dim place(9) As String
@@ -37,7 +35,7 @@ Module ModuleNumToWords
         ' two places and cut, not rounded, so .5 gives Fifty and .057 gives Five Paisas.
         If decimalPos > 0 Then
             ' decimalPos is location of decimal point in string. 
-            Cents = GetTens(Left(Mid(MyNumber, decimalPos + 1) & "00", 2))
+            Paise = GetTens(Left(Mid(MyNumber, decimalPos + 1) & "00", 2))
             MyNumber = Trim(Left(MyNumber, decimalPos - 1))
         End If
 
@@ -70,7 +68,7 @@ Module ModuleNumToWords
 
             ' A group of zeros spells as empty, so its place word is skipped too.
             If Not Hundreds = "" Then
-                Dollars = Hundreds & place(I) & Dollars
+                Rupees = Hundreds & place(I) & Rupees
             End If
 
             If I = 2 Then
@@ -97,25 +95,25 @@ Module ModuleNumToWords
             I = I + 1
         Loop
         ' An integral part of exactly one reads as singular Rupee.
-        Select Case Dollars
+        Select Case Rupees
             Case ""
-                Dollars = "No Rupees"
+                Rupees = "No Rupees"
             Case "One"
-                Dollars = "One Rupee"
+                Rupees = "One Rupee"
             Case Else
-                Dollars = " Rupees " & Dollars
+                Rupees = " Rupees " & Rupees
         End Select
 
-        Select Case Cents
+        Select Case Paise
             Case ""
-                Cents = ""
+                Paise = ""
             Case "One"
-                Cents = " and One Paisa"
+                Paise = " and One Paisa"
             Case Else
-                Cents = " and " & Cents & " Paisas"
+                Paise = " and " & Paise & " Paisas"
         End Select
 
-        SpellNumber = Dollars & Cents & " Only"
+        SpellNumber = Rupees & Paise & " Only"
         ' The reset keeps the next number on the Hundred branch of GetHundreds.
         iLoop = 0
     End Function
