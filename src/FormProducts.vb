@@ -14,7 +14,8 @@ Public Class FormProducts
         ActiveDataSourceForThisForm.ResumeBinding()
     End Sub
     Private Sub FormProducts_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-
+        ' The shared table keeps telling a closed list of its changes unless the list lets go of it.
+        ActiveDataSourceForThisForm.DataSource = Nothing
 
     End Sub
     Private Sub FormProducts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -116,6 +116,8 @@ Public Class ListTests
         OpenNewOrganisation()
         ExecuteSQL("INSERT INTO Items (Item_Name, Unit_Price) VALUES ('Ink', 5), ('Pen', 10)")
         LoadItems()
+        ' Opened twice: the list closed by the second opening must no longer hold the shared table.
+        OpenList(Forms.MDIParent1.ItemsToolStripMenuItem)
         Dim list As FormProducts = OpenList(Forms.MDIParent1.ItemsToolStripMenuItem)
         Assert.Equal("Items List", list.Text)
         Assert.False(list.DataGridView1.Columns(0).Visible)
@@ -128,6 +130,7 @@ Public Class ListTests
         Run(Sub() list.DeleteToolStripMenuItem.PerformClick())
         Assert.Equal("1 record(s) deleted.", Messages(1))
         Assert.Equal("Ink", Query("SELECT group_concat(Item_Name) FROM Items"))
+        Assert.Equal({"Ink"}, list.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Item_Name").Value)))
 
         ExecuteSQL("INSERT INTO Items (Item_Name) VALUES ('Nib')")
         LoadItems()
