@@ -225,7 +225,8 @@ Partial Public Class FormNewInvoice
         ' This is the reverse step: percentage = value × 100 / (price × quantity), e.g. 100 × 100
         ' / 1000 = 10.00. With price or quantity at zero there is no percentage, and 0.00 is
         ' shown.
-        TextBoxDiscount_pc.Text = Format(IIf(ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text) = 0, 0, ToNumber(TextBoxDiscountValue.Text) * 100 / (ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text))), "0.00")
+        Dim PriceTimesQuantity As Double = ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text)
+        TextBoxDiscount_pc.Text = Format(IIf(PriceTimesQuantity = 0, 0, ToNumber(TextBoxDiscountValue.Text) * 100 / PriceTimesQuantity), "0.00")
         doCalc()
     End Sub
     Private Sub TextBoxPriceAfterDiscount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

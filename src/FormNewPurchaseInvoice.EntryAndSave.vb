@@ -155,7 +155,8 @@ Partial Public Class FormNewPurchaseInvoice
         ' This is the reverse of the percentage handler. Example: 50 x 100 / (100 x 5) = 10.00.
         ' With price or quantity at zero there is no percentage and 0.00 is shown. doCalc then
         ' uses the typed amount.
-        TextBoxDiscount_pc.Text = Format(IIf(ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text) = 0, 0, ToNumber(TextBoxDiscountValue.Text) * 100 / (ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text))), "0.00")
+        Dim PriceTimesQuantity As Double = ToNumber(TextBoxUnitPrice.Text) * ToNumber(TextBoxQuantity.Text)
+        TextBoxDiscount_pc.Text = Format(IIf(PriceTimesQuantity = 0, 0, ToNumber(TextBoxDiscountValue.Text) * 100 / PriceTimesQuantity), "0.00")
         doCalc()
     End Sub
 
