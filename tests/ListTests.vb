@@ -5,6 +5,11 @@ Public Class ListTests
         Return Forms.FormProducts
     End Function
 
+    ''' <summary>The item names the list's grid shows, its blank new row left out.</summary>
+    Private Shared Function ShownItemNames(ByVal list As FormProducts) As IEnumerable(Of String)
+        Return list.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Item_Name").Value))
+    End Function
+
     Private Shared Sub FillCustomer(ByVal f As DialogCustomerMaster, ByVal name As String, ByVal gstin As String, ByVal state As String)
         f.TextBoxCustomerName.Text = name
         f.TextBoxBAdd1.Text = "12 Park Street"
@@ -130,13 +135,13 @@ Public Class ListTests
         Run(Sub() list.DeleteToolStripMenuItem.PerformClick())
         Assert.Equal("1 record(s) deleted.", Messages(1))
         Assert.Equal("Ink", Query("SELECT group_concat(Item_Name) FROM Items"))
-        Assert.Equal({"Ink"}, list.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Item_Name").Value)))
+        Assert.Equal({"Ink"}, ShownItemNames(list))
 
         ExecuteSQL("INSERT INTO Items (Item_Name) VALUES ('Nib')")
         LoadItems()
         list.RefreshToolStripMenuItem.PerformClick()
         Assert.False(list.DataGridView1.Columns(0).Visible)
-        Assert.Equal({"Ink", "Nib"}, list.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("Item_Name").Value.ToString))
+        Assert.Equal({"Ink", "Nib"}, ShownItemNames(list))
         ' Add New still knows its list after the refresh.
         OnDialog(Of DialogItemsMaster)(Sub(f) f.Cancel_Button.PerformClick())
         Run(Sub() list.ButtonAddNew.PerformClick())
